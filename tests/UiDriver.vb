@@ -1,0 +1,144 @@
+Option Strict Off
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Npgsql
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' 画面をテストで動かすための下回り。画面は STA スレッドで開き、途中で出るメッセージボックスや
+''' ダイアログにはタイマーから順に答える（答えが無い時はメッセージボックスは OK／既定、ダイアログは閉じる）。
+''' </summary>
+Public Module UiDriver
+
+    Public Const C_TEST_DB As String = "Host=localhost;Port=5432;Database=h0314mh_test;Username=postgres;Password=postgres"
+
+    ''' <summary>表示されたメッセージボックスの文言</summary>
+    Public Messages As New List(Of String)
+    Private ReadOnly mqueAnswers As New Queue(Of Func(Of Form, Boolean))
+    Private mfrmMain As Form
+
+    ''' <summary>次に開くモーダル画面への操作（True を返せば済み）</summary>
+    Public Sub Answer(ByVal fnc As Func(Of Form, Boolean))
+        mqueAnswers.Enqueue(fnc)
+    End Sub
+
+    ''' <summary>次のメッセージボックスを指定のボタンで閉じる</summary>
+    Public Sub AnswerMessage(ByVal result As DialogResult)
+        Answer(Function(f) fncClickMessage(f, result))
+    End Sub
+
+    ''' <summary>次のダイアログ（型 T）に操作を行って閉じる</summary>
+    Public Sub AnswerDialog(Of T As Form)(ByVal act As Action(Of T))
+        Answer(Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   act(DirectCast(f, T))
+                   If f.Visible Then f.Close()
+                   Return True
+               End Function)
+    End Sub
+
+    Private Function fncClickMessage(ByVal f As Form, ByVal result As DialogResult) As Boolean
+        If Not f.GetType().Name = "MessageBoxForm" Then Return False
+        Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+        Dim buttons = DirectCast(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
+        For Each b In buttons
+            If b IsNot Nothing AndAlso (b.DialogResult = result OrElse result = DialogResult.None) Then b.PerformClick() : Return True
+        Next
+        f.Close()
+        Return True
+    End Function
+
+    Private Sub subTick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim frmTop As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f IsNot mfrmMain AndAlso f.Visible AndAlso f.Modal Then frmTop = f
+        Next
+        If frmTop Is Nothing Then Return
+        If mqueAnswers.Count > 0 AndAlso mqueAnswers.Peek()(frmTop) Then
+            mqueAnswers.Dequeue()
+        ElseIf Not fncClickMessage(frmTop, DialogResult.None) Then
+            frmTop.Close()
+        End If
+    End Sub
+
+    ''' <summary>画面の操作を STA スレッドで行う（例外はテストへ戻す）</summary>
+    Public Sub RunUi(ByVal act As Action)
+        Dim exError As Exception = Nothing
+        Dim th As New Thread(Sub()
+                                 Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+                                 AddHandler tmr.Tick, AddressOf subTick
+                                 tmr.Start()
+                                 Try
+                                     act()
+                                 Catch ex As Exception
+                                     exError = ex
+                                 Finally
+                                     tmr.Stop()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         f.Close()
+                                     Next
+                                 End Try
+                             End Sub)
+        th.SetApartmentState(ApartmentState.STA)
+        th.Start()
+        th.Join()
+        Messages.Clear()
+        mqueAnswers.Clear()
+        If exError IsNot Nothing Then Throw New Exception(exError.ToString, exError)
+    End Sub
+
+    ''' <summary>イベントを処理しながら待つ</summary>
+    Public Sub Pump(Optional ByVal intMs As Integer = 200)
+        Dim dteEnd = Date.Now.AddMilliseconds(intMs)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Date.Now < dteEnd
+    End Sub
+
+    ''' <summary>端末設定と画面定義を実行フォルダに置き、テスト用 DB を向けて本画面を開く</summary>
+    Public Function StartMain(Optional ByVal strSetting As String = "", Optional ByVal strValue As String = "") As frmH0314MH
+        subPrepareFiles(strSetting, strValue)
+        gobjCommDB = Nothing
+        Dim frm As New frmH0314MH
+        mfrmMain = frm
+        frm.Show()
+        Pump(500)
+        Return frm
+    End Function
+
+    Private Sub subPrepareFiles(ByVal strSetting As String, ByVal strValue As String)
+        Dim strFrom = AppDomain.CurrentDomain.BaseDirectory
+        For Each strDir In {"INI", "Label"}
+            Directory.CreateDirectory(Path.Combine(Application.StartupPath, strDir))
+            For Each strFile In Directory.GetFiles(Path.Combine(strFrom, strDir))
+                Dim strTo = Path.Combine(Application.StartupPath, strDir, Path.GetFileName(strFile))
+                If Path.GetFullPath(strFile) <> Path.GetFullPath(strTo) Then File.Copy(strFile, strTo, True)
+            Next
+        Next
+        Dim strIni = Path.Combine(Application.StartupPath, "INI", "端末設定.xml")
+        Dim doc = XDocument.Load(Path.Combine(strFrom, "INI", "端末設定.xml"))
+        doc.Root.Element("Xmlオラクル").Value = C_TEST_DB
+        If strSetting <> "" Then doc.Root.Element(strSetting).Value = strValue
+        doc.Save(strIni)
+    End Sub
+
+    ''' <summary>キー操作（コントロールの KeyDown を起こす）</summary>
+    Public Sub Key(ByVal ctl As Control, ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {New KeyEventArgs(k)})
+        Pump(100)
+    End Sub
+
+    ''' <summary>テスト用 DB に SQL を実行し、最初の値を返す</summary>
+    Public Function Sql(ByVal strSQL As String) As Object
+        Using cnn As New NpgsqlConnection(C_TEST_DB)
+            cnn.Open()
+            Using cmd As New NpgsqlCommand(strSQL, cnn)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+End Module
