@@ -67,9 +67,9 @@ Namespace cntHaedPanel
             mlblName(0).SetBounds(M, M, Math.Max(10, Width - 2 * M - intIdW - G), intTitleH)
             mlblName(1).SetBounds(Width - M - intIdW, M, intIdW, intTitleH \ 2)
             mlblName(2).SetBounds(Width - M - intIdW, M + intTitleH \ 2, intIdW, intTitleH - intTitleH \ 2)
-            ' 下段: 店舗・端末・担当者（見出しと値）
+            ' 下段（右寄せ）: 店舗・端末・担当者（見出しと値）
             Dim intW() As Integer = {0, 0, 0, 96, 72, 96, 56, 80, 72, 240}
-            Dim intX As Integer = M
+            Dim intX As Integer = Math.Max(M, Width - M - intW.Sum() - 16)
             For intI As Integer = 3 To 9
                 mlblName(intI).SetBounds(intX, Height - M - intRowH, intW(intI), intRowH)
                 intX += intW(intI) + If(intI = 4 OrElse intI = 6, 8, 0)

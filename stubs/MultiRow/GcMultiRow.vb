@@ -25,6 +25,7 @@ Namespace GrapeCity.Win.MultiRow
         Friend mSuppress As Boolean                 ' 行の増減・再構成中は検証・イベントを出さない
         Private mInValidate As Boolean
         Private mLeaving As Boolean                 ' グリッドの外へフォーカスが移る途中
+        Private mFocusing As Boolean                ' グリッド内でフォーカスを移している途中
 
         Public ReadOnly Property ShortcutKeyManager As New ShortcutKeyManager()
         Public ReadOnly Property AlternatingRowsDefaultCellStyle As New CellStyle()
@@ -188,13 +189,11 @@ Namespace GrapeCity.Win.MultiRow
 
         ''' <summary>グリッドへフォーカスを移す（現在セルがなければ先頭の入力セル）</summary>
         Public Shadows Function Focus() As Boolean
-            If mGrid.CurrentCell Is Nothing AndAlso mGrid.RowCount > 0 AndAlso mTabOrder.Length > 0 Then
-                mGrid.CurrentCell = mGrid(mTabOrder(0), 0)
-            End If
             If mEditCell IsNot Nothing Then Return mEditor.Focus()
-            Dim ok As Boolean = mGrid.Focus()
+            If Not ContainsFocus Then Return mGrid.Focus()   ' 続きは OnEnter
+            subEnsureCurrent()
             subBeginEdit()
-            Return ok
+            Return True
         End Function
 #End Region
 
@@ -217,7 +216,7 @@ Namespace GrapeCity.Win.MultiRow
                 Dim rowYs As List(Of Integer) = mCells.Select(Function(c) c.Location.Y).Distinct().OrderBy(Function(y) y).ToList()
                 Dim headYs As List(Of Integer) = heads.Select(Function(h) h.Location.Y).Distinct().OrderBy(Function(y) y).ToList()
                 For Each c As Cell In mCells
-                    Dim col As New DataGridViewTextBoxColumn() With {.Name = c.Name, .Width = c.Size.Width, .SortMode = DataGridViewColumnSortMode.NotSortable}
+                    Dim col As New DataGridViewTextBoxColumn() With {.Name = c.Name, .HeaderText = "", .Width = c.Size.Width, .SortMode = DataGridViewColumnSortMode.NotSortable}
                     c.Style.subCopyTo(col.DefaultCellStyle)
                     If TypeOf c Is NumericUpDownCell AndAlso c.Style.TextAlign = MultiRowContentAlignment.NotSet Then
                         col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -293,13 +292,14 @@ Namespace GrapeCity.Win.MultiRow
             mEditor.Font = st.Font
             mEditor.BackColor = st.BackColor
             mEditor.ForeColor = st.ForeColor
+            mEditor.ImeMode = t.Style.ImeMode
             mEditor.TextAlign = If(st.Alignment = DataGridViewContentAlignment.MiddleRight, HorizontalAlignment.Right, HorizontalAlignment.Left)
             mEditor.Text = t.fncFormat(cc.Value, True)
             mEditCell = cc
             subPlaceEditor()
             mEditor.Visible = True
             RaiseEvent EditingControlShowing(Me, New EditingControlShowingEventArgs(mEditor))
-            mEditor.Focus()
+            subFocusInside(mEditor)
             If t.HighlightText Then mEditor.SelectAll() Else mEditor.SelectionStart = mEditor.TextLength
         End Sub
 
@@ -307,8 +307,14 @@ Namespace GrapeCity.Win.MultiRow
         Private Sub subCancelEdit()
             If mEditCell Is Nothing Then Exit Sub
             mEditCell = Nothing
-            If mEditor.Focused AndAlso Not mLeaving Then mGrid.Focus()
+            If mEditor.Focused AndAlso Not mLeaving Then subFocusInside(mGrid)
             mEditor.Visible = False
+        End Sub
+
+        Private Sub subFocusInside(ByVal c As Control)
+            mFocusing = True
+            c.Focus()
+            mFocusing = False
         End Sub
 
         Private Sub subPlaceEditor()
@@ -331,7 +337,7 @@ Namespace GrapeCity.Win.MultiRow
         Friend Function fncValidate() As Boolean
             Dim cc As DataGridViewCell = mGrid.CurrentCell
             If mSuppress OrElse mInValidate OrElse cc Is Nothing Then Return True
-            Dim text As String = If(mEditCell IsNot Nothing, mEditor.Text, mCells(cc.ColumnIndex).fncFormat(cc.Value, False))
+            Dim text As String = If(mEditCell IsNot Nothing, mEditor.Text, mCells(cc.ColumnIndex).fncFormat(cc.Value, True))
             Dim e As New CellValidatingEventArgs(cc.RowIndex, mCells(cc.ColumnIndex).Name, text)
             mInValidate = True
             Try
@@ -340,7 +346,7 @@ Namespace GrapeCity.Win.MultiRow
                 mInValidate = False
             End Try
             If e.Cancel Then
-                If mEditCell IsNot Nothing AndAlso Not mLeaving Then mEditor.Focus()
+                If mEditCell IsNot Nothing AndAlso Not mLeaving Then subFocusInside(mEditor)
                 Return False
             End If
             EndEdit()
@@ -414,10 +420,19 @@ Namespace GrapeCity.Win.MultiRow
 #Region "イベント"
         Protected Overrides Sub OnEnter(ByVal e As EventArgs)
             MyBase.OnEnter(e)
-            If mGrid.CurrentCell Is Nothing AndAlso mGrid.RowCount > 0 AndAlso mTabOrder.Length > 0 Then
-                mGrid.CurrentCell = mGrid(mTabOrder(0), 0)
+            If mFocusing Then Exit Sub      ' グリッド内の移動（Mono はここでも Enter を出す）
+            Dim cc As DataGridViewCell = mGrid.CurrentCell
+            If cc Is Nothing Then
+                subEnsureCurrent()
+            Else
+                RaiseEvent CellEnter(Me, New CellEventArgs(cc.RowIndex, mCells(cc.ColumnIndex).Name))
             End If
             subBeginEdit()
+        End Sub
+
+        ''' <summary>現在セルがなければ先頭行の最初の入力セルにする</summary>
+        Private Sub subEnsureCurrent()
+            If mGrid.CurrentCell Is Nothing AndAlso mGrid.RowCount > 0 AndAlso mTabOrder.Length > 0 Then mGrid.CurrentCell = mGrid(mTabOrder(0), 0)
         End Sub
 
         ''' <summary>入力中にグリッドの外へフォーカスが移るときも検証する</summary>
@@ -446,16 +461,24 @@ Namespace GrapeCity.Win.MultiRow
             e.FormattingApplied = True
         End Sub
 
-        ''' <summary>チェックボックスセル：値 0 以外をチェックありとして描く</summary>
+        ''' <summary>チェックボックスセルは値 0 以外をチェックありとして描く。行ヘッダーは ShowIndicator が False なら番号だけ描く。</summary>
         Private Sub mGrid_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles mGrid.CellPainting
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= mCells.Length Then Exit Sub
-            If Not TypeOf mCells(e.ColumnIndex) Is CheckBoxCell Then Exit Sub
-            e.PaintBackground(e.ClipBounds, mGrid.CurrentCellAddress = New Point(e.ColumnIndex, e.RowIndex))
-            Dim v As Object = mGrid(e.ColumnIndex, e.RowIndex).Value
-            Dim blnOn As Boolean = v IsNot Nothing AndAlso IsNumeric(v) AndAlso CDec(v) <> 0
+            If e.RowIndex < 0 OrElse e.ColumnIndex >= mCells.Length Then Exit Sub
             Dim b As Rectangle = e.CellBounds
-            ControlPaint.DrawCheckBox(e.Graphics, New Rectangle(b.X + (b.Width - 14) \ 2, b.Y + (b.Height - 14) \ 2, 14, 14),
-                                      If(blnOn, ButtonState.Checked, ButtonState.Normal) Or If(mReadOnly OrElse Not Enabled, ButtonState.Inactive, ButtonState.Normal))
+            If e.ColumnIndex < 0 Then
+                If mRowHeader Is Nothing OrElse mRowHeader.ShowIndicator Then Exit Sub
+                e.PaintBackground(e.ClipBounds, False)
+                TextRenderer.DrawText(e.Graphics, CStr(mGrid.Rows(e.RowIndex).HeaderCell.Value), e.CellStyle.Font, b, e.CellStyle.ForeColor,
+                                      TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            ElseIf TypeOf mCells(e.ColumnIndex) Is CheckBoxCell Then
+                e.PaintBackground(e.ClipBounds, mGrid.CurrentCellAddress = New Point(e.ColumnIndex, e.RowIndex))
+                Dim v As Object = mGrid(e.ColumnIndex, e.RowIndex).Value
+                Dim blnOn As Boolean = v IsNot Nothing AndAlso IsNumeric(v) AndAlso CDec(v) <> 0
+                ControlPaint.DrawCheckBox(e.Graphics, New Rectangle(b.X + (b.Width - 14) \ 2, b.Y + (b.Height - 14) \ 2, 14, 14),
+                                          If(blnOn, ButtonState.Checked, ButtonState.Normal) Or If(mReadOnly OrElse Not Enabled, ButtonState.Inactive, ButtonState.Normal))
+            Else
+                Exit Sub
+            End If
             e.Handled = True
         End Sub
 
@@ -466,10 +489,6 @@ Namespace GrapeCity.Win.MultiRow
             If mGrid.CurrentCellAddress <> New Point(e.ColumnIndex, e.RowIndex) Then Exit Sub
             RaiseEvent CellContentClick(Me, New CellEventArgs(e.RowIndex, mCells(e.ColumnIndex).Name))
             mGrid.InvalidateCell(e.ColumnIndex, e.RowIndex)
-        End Sub
-
-        Private Sub mGrid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles mGrid.CellDoubleClick
-            If mEditCell IsNot Nothing AndAlso mEditCell.RowIndex = e.RowIndex AndAlso mEditCell.ColumnIndex = e.ColumnIndex Then mEditor.subDoubleClick()
         End Sub
 #End Region
 

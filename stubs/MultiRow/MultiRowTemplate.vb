@@ -380,10 +380,6 @@ Namespace GrapeCity.Win.MultiRow
                 AndAlso e.KeyChar <> "-"c AndAlso e.KeyChar <> "."c Then e.Handled = True
         End Sub
 
-        ''' <summary>セル上のダブルクリックを編集コントロールのダブルクリックとして通知する</summary>
-        Friend Sub subDoubleClick()
-            OnDoubleClick(EventArgs.Empty)
-        End Sub
     End Class
 #End Region
 
