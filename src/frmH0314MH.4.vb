@@ -601,11 +601,11 @@ Partial Public Class frmH0314MH
     Private Function CheckLockSDate() As Boolean
         '■処理ロック
         Dim strMSG As String
-        ' Checks only when the lock flag is off, gintLockDate is above zero and the value is not
+        ' Checks only when the lock flag is on, gintLockDate is above zero and the value is not
         ' being set by code (mblnChk_Cancel). A date outside gstrUnLockFrom to gstrUnLockTo, both
         ' inclusive, gives True. In every other case the function ends without a Return, so it
         ' gives the default False.
-        If (gblnEnableLockDate_SDate = False) And (0 < gintLockDate) And (mblnChk_Cancel = False) Then
+        If (gblnEnableLockDate_SDate = True) And (0 < gintLockDate) And (mblnChk_Cancel = False) Then
             If (fncCheck_CInt(txtSDate.Text) < fncCheck_CInt(gstrUnLockFrom)) Or (fncCheck_CInt(txtSDate.Text) > fncCheck_CInt(gstrUnLockTo)) Then
                 strMSG = "仕入ロック日 " & gstrUnLockFrom & " ～ " & gstrUnLockTo & "以外は入力出来ません"
                 MessageBox.Show(strMSG, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
