@@ -591,7 +591,7 @@ Partial Public Class frmH0314MH
                     End If
 
                     text = text.Replace(",", "")
-                    If Len(text) > c.Maximum.ToString.Length Then
+                    If Len(text) >= c.Maximum.ToString.Length Then
                         e.Handled = True
                     End If
                 End If
