@@ -77,7 +77,7 @@ Public Module UiDriver
                                  Finally
                                      tmr.Stop()
                                      For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                         f.Close()
+                                         f.Dispose()
                                      Next
                                  End Try
                              End Sub)

@@ -53,13 +53,6 @@ Namespace frmMASTER_GET
             subSetColumns({"CD", "コード", "100", "0"}, {"NM", "名称", "280"})
         End Sub
 
-        ''' <summary>画面の版（呼出し側は数字だけを見る。アセンブリの版を使う）</summary>
-        Public Shadows ReadOnly Property ProductVersion As String
-            Get
-                Return Me.GetType().Assembly.GetName().Version.ToString()
-            End Get
-        End Property
-
         Protected Overrides Sub subOpen()
             mblnOutFlag = False
             mlngOutCD = 0

@@ -17,7 +17,7 @@ Namespace frmSK_DENP_GET
         Public gintInDenpNo As Integer
         Public gintInIKaisya As Integer
         Public gintIn店舗 As Integer
-        ''' <summary>以下は呼出し側が 0 / False で渡す（保持のみ）</summary>
+        ''' <summary>以下は保持のみ（伝票は絞らない。区分の判定は呼出し側）</summary>
         Public gintInMode As Integer
         Public gintIn区分 As Integer
         Public gintIn処理日付 As Integer

@@ -31,7 +31,8 @@ Namespace cls共通
 
             pnlBtn.Dock = DockStyle.Bottom
             pnlBtn.Height = 44
-            lblCount.SetBounds(8, 14, 150, 20)
+            lblCount.Location = New Point(8, 14)
+            lblCount.AutoSize = True
             btnCancel.Text = "キャンセル"
             btnOK.Text = "確定"
             For Each btn As Button In {btnCancel, btnOK}
@@ -40,7 +41,7 @@ Namespace cls共通
             Next
             btnCancel.Location = New Point(pnlBtn.Width - 108, 7)
             btnOK.Location = New Point(pnlBtn.Width - 214, 7)
-            pnlBtn.Controls.AddRange({lblCount, btnOK, btnCancel})
+            pnlBtn.Controls.AddRange({btnOK, btnCancel, lblCount})
             AddHandler btnOK.Click, Sub() subOK()
             AddHandler btnCancel.Click, Sub() subCancel()
 

@@ -446,10 +446,16 @@ Namespace GrapeCity.Win.MultiRow
             End Try
         End Sub
 
-        Protected Overrides Sub OnEnabledChanged(ByVal e As EventArgs)
-            MyBase.OnEnabledChanged(e)
-            If Not Enabled Then subCancelEdit()
-        End Sub
+        ''' <summary>使用不可にしたときは入力をやめる（モーダル画面で親フォームが無効になるときはやめない）</summary>
+        Public Shadows Property Enabled As Boolean
+            Get
+                Return MyBase.Enabled
+            End Get
+            Set(value As Boolean)
+                If Not value Then subCancelEdit()
+                MyBase.Enabled = value
+            End Set
+        End Property
 
         Private Sub mGrid_Scroll(sender As Object, e As ScrollEventArgs) Handles mGrid.Scroll
             subPlaceEditor()
