@@ -61,6 +61,14 @@ Public Class DetailTests
                   ClickCell(frm, 0, "chkDelete")
                   Assert.Equal("3", frm.lblTkosu.Text)                 '2 行目の在庫数 3 だけ
                   Assert.Equal("1,350", frm.lblTDkei.Text)
+                  'タグは 3 桁まで（桁が埋まったら次の数字は受け付けない）
+                  frm.mrsMeisai.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(1, "TAG")
+                  Pump(50)
+                  Dim ed = fncEditor(frm.mrsMeisai)
+                  ed.Text = "123"
+                  Assert.True(KeyPress(ed, "4"c))
+                  ed.Text = "12"
+                  Assert.False(KeyPress(ed, "3"c))
               End Sub)
     End Sub
 

@@ -131,6 +131,19 @@ Public Module UiDriver
         Pump(100)
     End Sub
 
+    ''' <summary>文字キー（KeyPress）を送り、受け付けなかった時 True</summary>
+    Public Function KeyPress(ByVal ctl As Control, ByVal c As Char) As Boolean
+        Dim e As New KeyPressEventArgs(c)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {e})
+        Return e.Handled
+    End Function
+
+    ''' <summary>入力欄を離れた時の Validated を起こす</summary>
+    Public Sub Validated(ByVal ctl As Control)
+        GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
+        Pump(50)
+    End Sub
+
     ''' <summary>テスト用 DB に SQL を実行し、最初の値を返す</summary>
     Public Function Sql(ByVal strSQL As String) As Object
         Using cnn As New NpgsqlConnection(C_TEST_DB)
