@@ -34,7 +34,7 @@ Public Module UiDriver
         Answer(Function(f)
                    If Not TypeOf f Is T Then Return False
                    act(DirectCast(f, T))
-                   If f.Visible Then f.Close()
+                   If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()
                    Return True
                End Function)
     End Sub
