@@ -18,6 +18,7 @@ Public Module UiDriver
     Public Messages As New List(Of String)
     Private ReadOnly mqueAnswers As New Queue(Of Func(Of Form, Boolean))
     Private mfrmMain As Form
+    Private mexAnswer As Exception
 
     ''' <summary>次に開くモーダル画面への操作（True を返せば済み）</summary>
     Public Sub Answer(ByVal fnc As Func(Of Form, Boolean))
@@ -56,11 +57,18 @@ Public Module UiDriver
             If f IsNot mfrmMain AndAlso f.Visible AndAlso f.Modal Then frmTop = f
         Next
         If frmTop Is Nothing Then Return
-        If mqueAnswers.Count > 0 AndAlso mqueAnswers.Peek()(frmTop) Then
-            mqueAnswers.Dequeue()
-        ElseIf Not fncClickMessage(frmTop, DialogResult.None) Then
+        Try
+            If mqueAnswers.Count > 0 AndAlso mqueAnswers.Peek()(frmTop) Then
+                mqueAnswers.Dequeue()
+            ElseIf Not fncClickMessage(frmTop, DialogResult.None) Then
+                frmTop.Close()
+            End If
+        Catch ex As Exception
+            '答えの中で失敗した時はテストの失敗として後で返す
+            If mexAnswer Is Nothing Then mexAnswer = ex
+            mqueAnswers.Clear()
             frmTop.Close()
-        End If
+        End Try
     End Sub
 
     ''' <summary>画面の操作を STA スレッドで行う（例外はテストへ戻す）</summary>
@@ -86,6 +94,8 @@ Public Module UiDriver
         th.Join()
         Messages.Clear()
         mqueAnswers.Clear()
+        If mexAnswer IsNot Nothing Then exError = mexAnswer
+        mexAnswer = Nothing
         If exError IsNot Nothing Then Throw New Exception(exError.ToString, exError)
     End Sub
 
