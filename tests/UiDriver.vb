@@ -45,7 +45,7 @@ Public Module UiDriver
         Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
         Dim buttons = DirectCast(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
         For Each b In buttons
-            If b IsNot Nothing AndAlso (b.DialogResult = result OrElse result = DialogResult.None) Then b.PerformClick() : Return True
+            If b IsNot Nothing AndAlso (b.Text = result.ToString OrElse result = DialogResult.None) Then b.PerformClick() : Return True
         Next
         f.Close()
         Return True
