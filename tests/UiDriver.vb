@@ -16,59 +16,74 @@ Public Module UiDriver
 
     ''' <summary>表示されたメッセージボックスの文言</summary>
     Public Messages As New List(Of String)
-    Private ReadOnly mqueAnswers As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly mqueAnswers As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private mfrmMain As Form
+    Private mfrmBusy As Form
     Private mexAnswer As Exception
 
-    ''' <summary>次に開くモーダル画面への操作（True を返せば済み）</summary>
-    Public Sub Answer(ByVal fnc As Func(Of Form, Boolean))
-        mqueAnswers.Enqueue(fnc)
+    ''' <summary>次に開くモーダル画面（fncMatch が True のもの）への操作</summary>
+    Public Sub Answer(ByVal fncMatch As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        mqueAnswers.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(fncMatch, act))
     End Sub
 
     ''' <summary>次のメッセージボックスを指定のボタンで閉じる</summary>
     Public Sub AnswerMessage(ByVal result As DialogResult)
-        Answer(Function(f) fncClickMessage(f, result))
+        Answer(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) subClickMessage(f, result))
     End Sub
 
     ''' <summary>次のダイアログ（型 T）に操作を行って閉じる</summary>
     Public Sub AnswerDialog(Of T As Form)(ByVal act As Action(Of T))
-        Answer(Function(f)
-                   If Not TypeOf f Is T Then Return False
+        Answer(Function(f) TypeOf f Is T,
+               Sub(f)
+                   f.DialogResult = DialogResult.None
                    act(DirectCast(f, T))
                    If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()
-                   Return True
-               End Function)
+               End Sub)
     End Sub
 
-    Private Function fncClickMessage(ByVal f As Form, ByVal result As DialogResult) As Boolean
-        If Not f.GetType().Name = "MessageBoxForm" Then Return False
+    Private Sub subClickMessage(ByVal f As Form, ByVal result As DialogResult)
         Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
         Dim buttons = DirectCast(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
         For Each b In buttons
-            If b IsNot Nothing AndAlso (b.Text = result.ToString OrElse result = DialogResult.None) Then b.PerformClick() : Return True
+            If b IsNot Nothing AndAlso (b.Text = result.ToString OrElse result = DialogResult.None) Then b.PerformClick() : Return
         Next
         f.Close()
-        Return True
-    End Function
+    End Sub
 
+    ''' <summary>一番上のモーダル画面に次の答えを返す（答えは画面のメッセージ処理の中で行う）</summary>
     Private Sub subTick(ByVal sender As Object, ByVal e As EventArgs)
         Dim frmTop As Form = Nothing
         For Each f As Form In Application.OpenForms
             If f IsNot mfrmMain AndAlso f.Visible AndAlso f.Modal Then frmTop = f
         Next
-        If frmTop Is Nothing Then Return
-        Try
-            If mqueAnswers.Count > 0 AndAlso mqueAnswers.Peek()(frmTop) Then
-                mqueAnswers.Dequeue()
-            ElseIf Not fncClickMessage(frmTop, DialogResult.None) Then
-                frmTop.Close()
-            End If
-        Catch ex As Exception
-            '答えの中で失敗した時はテストの失敗として後で返す
-            If mexAnswer Is Nothing Then mexAnswer = ex
-            mqueAnswers.Clear()
-            frmTop.Close()
-        End Try
+        If frmTop Is Nothing OrElse frmTop Is mfrmBusy Then Return
+        Dim act As Action(Of Form)
+        If mqueAnswers.Count > 0 AndAlso mqueAnswers.Peek().Key(frmTop) Then
+            act = mqueAnswers.Dequeue().Value
+        ElseIf frmTop.GetType().Name = "MessageBoxForm" Then
+            act = Sub(f) subClickMessage(f, DialogResult.None)
+        Else
+            act = Sub(f) f.Close()
+        End If
+        '答えた画面は閉じる（見えなくなる）まで二度は答えない
+        mfrmBusy = frmTop
+        Dim h As EventHandler = Nothing
+        h = Sub(s2, e2)
+                If frmTop.Visible Then Return
+                RemoveHandler frmTop.VisibleChanged, h
+                If mfrmBusy Is frmTop Then mfrmBusy = Nothing
+            End Sub
+        AddHandler frmTop.VisibleChanged, h
+        frmTop.BeginInvoke(New Action(Sub()
+                                          Try
+                                              act(frmTop)
+                                          Catch ex As Exception
+                                              '答えの中で失敗した時はテストの失敗として後で返す
+                                              If mexAnswer Is Nothing Then mexAnswer = ex
+                                              mqueAnswers.Clear()
+                                              frmTop.Close()
+                                          End Try
+                                      End Sub))
     End Sub
 
     ''' <summary>画面の操作を STA スレッドで行う（例外はテストへ戻す）</summary>
@@ -109,8 +124,9 @@ Public Module UiDriver
     End Sub
 
     ''' <summary>端末設定と画面定義を実行フォルダに置き、テスト用 DB を向けて本画面を開く</summary>
-    Public Function StartMain(Optional ByVal strSetting As String = "", Optional ByVal strValue As String = "") As frmH0314MH
-        subPrepareFiles(strSetting, strValue)
+    Public Function StartMain(Optional ByVal strSetting As String = "", Optional ByVal strValue As String = "",
+                              Optional ByVal blnNewFiles As Boolean = True) As frmH0314MH
+        If blnNewFiles Then subPrepareFiles(strSetting, strValue)
         gobjCommDB = Nothing
         Dim frm As New frmH0314MH
         mfrmMain = frm
@@ -153,6 +169,16 @@ Public Module UiDriver
         GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
         Pump(50)
     End Sub
+
+    ''' <summary>画面の中のコントロール（型と条件で探す）</summary>
+    Public Function Find(Of T As Control)(ByVal ctl As Control, Optional ByVal fnc As Func(Of T, Boolean) = Nothing) As T
+        For Each c As Control In ctl.Controls
+            If TypeOf c Is T AndAlso (fnc Is Nothing OrElse fnc(DirectCast(c, T))) Then Return DirectCast(c, T)
+            Dim found = Find(Of T)(c, fnc)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
 
     ''' <summary>テスト用 DB に SQL を実行し、最初の値を返す</summary>
     Public Function Sql(ByVal strSQL As String) As Object

@@ -136,7 +136,8 @@ Namespace NnsTextBox
 
 #Region "離脱時チェック"
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
-            If NnsExitCheck AndAlso NnsExitCheckSh AndAlso Not [ReadOnly] Then
+            '確認するのは入力された値（プログラムが入れた値は確認しない）
+            If NnsExitCheck AndAlso NnsExitCheckSh AndAlso Not [ReadOnly] AndAlso Modified Then
                 If fncExitCheck() = False Then
                     NnsErrValue = True
                     If NnsMsg <> "" Then MessageBox.Show(NnsMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
