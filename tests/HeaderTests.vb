@@ -3,18 +3,11 @@ Option Strict Off
 ''' <summary>伝票ヘッダーの入力（ジョブ 3）と担当者変更（ジョブ 2）</summary>
 Public Class HeaderTests
 
-    Private Sub subPickMaster(ByVal lngCd As Long)
-        AnswerDialog(Of frmMASTER_GET.mfrmMASTER_GET)(Sub(f)
-                                                           f.mblnOutFlag = True
-                                                           f.mlngOutCD = lngCd
-                                                       End Sub)
-    End Sub
-
     <Fact>
     Public Sub 担当者変更はパスワードを確かめてヘッダーに出す()
         RunUi(Sub()
                   Dim frm = StartMain()
-                  subPickMaster(2)
+                  PickMaster(2)
                   AnswerDialog(Of cls共通.mFrmPassWord)(Sub(f) f.mintPassWord = 1111)
                   AnswerMessage(DialogResult.OK)
                   AnswerDialog(Of frmMASTER_GET.mfrmMASTER_GET)(Sub(f) f.mblnOutFlag = False)
@@ -23,7 +16,7 @@ Public Class HeaderTests
                   Assert.Equal("パスワードが違います。担当者入力できません", Messages.Last)
                   Assert.Equal("山田 太郎", frm.CntHP.mcntHP_NAME(9))
 
-                  subPickMaster(2)
+                  PickMaster(2)
                   AnswerDialog(Of cls共通.mFrmPassWord)(Sub(f) f.mintPassWord = 1234)
                   Key(frm, Keys.ShiftKey)
                   Key(frm, Keys.F1 Or Keys.Shift)

@@ -60,10 +60,7 @@ Public Class SettingsTests
     Public Sub 終了すると担当者を端末設定に残し次の起動で使う()
         RunUi(Sub()
                   Dim frm = StartMain()
-                  AnswerDialog(Of frmMASTER_GET.mfrmMASTER_GET)(Sub(f)
-                                                                     f.mblnOutFlag = True
-                                                                     f.mlngOutCD = 2
-                                                                 End Sub)
+                  PickMaster(2)
                   subPassWord(1234)
                   Key(frm, Keys.ShiftKey)
                   Key(frm, Keys.F1 Or Keys.Shift)

@@ -4,6 +4,14 @@ Imports GrapeCity.Win.MultiRow
 ''' <summary>伝票入力の手順（画面の操作として行う）</summary>
 Public Module SlipSteps
 
+    ''' <summary>次のマスター検索でコードを選ぶ</summary>
+    Public Sub PickMaster(ByVal lngCd As Long)
+        AnswerDialog(Of frmMASTER_GET.mfrmMASTER_GET)(Sub(f)
+                                                           f.mblnOutFlag = True
+                                                           f.mlngOutCD = lngCd
+                                                       End Sub)
+    End Sub
+
     ''' <summary>伝票番号を入れて Enter（空欄なら新しい番号）</summary>
     Public Sub EnterSlipNo(ByVal frm As frmH0314MH, ByVal strDenp As String)
         frm.txtDenp.Focus()
