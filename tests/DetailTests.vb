@@ -62,13 +62,32 @@ Public Class DetailTests
                   Assert.Equal("3", frm.lblTkosu.Text)                 '2 行目の在庫数 3 だけ
                   Assert.Equal("1,350", frm.lblTDkei.Text)
                   'タグは 3 桁まで（桁が埋まったら次の数字は受け付けない）
-                  frm.mrsMeisai.CurrentCellPosition = New GrapeCity.Win.MultiRow.CellPosition(1, "TAG")
-                  Pump(50)
-                  Dim ed = fncEditor(frm.mrsMeisai)
+                  Dim ed = EditCell(frm, 1, "TAG")
                   ed.Text = "123"
                   Assert.True(KeyPress(ed, "4"c))
                   ed.Text = "12"
                   Assert.False(KeyPress(ed, "3"c))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Homeキーで商品とタグを一覧から選ぶ()
+        RunUi(Sub()
+                  Dim frm = StartMain()
+                  EnterSlipNo(frm, "9004")
+                  AnswerDialog(Of frmSYOHN_SELECT.mFrmSYOHN_SELECT)(Sub(f)
+                                                                         f.mblnOutFlag = True
+                                                                         f.mudtOutSYOHN = {New frmSYOHN_SELECT.mFrmSYOHN_SELECT.udtOutSYOHN With {.lngCD = 4900000000030}}
+                                                                     End Sub)
+                  Key(EditCell(frm, 0, "JAN"), Keys.Home)
+                  Assert.Equal("ジャケット 紺 L", frm.mrsMeisai(0, "JAN_NM").Value)
+                  AnswerDialog(Of frmLabelList)(Sub(f)
+                                                    f.lstLabel.SelectedIndex = 0
+                                                    f.btnOK.PerformClick()
+                                                End Sub)
+                  Key(EditCell(frm, 0, "TAG"), Keys.Home)
+                  Assert.Equal(1, gudtMeisai(1).mintLABELNO)
+                  Assert.Equal(1D, Cel(frm, 0, "TAG"))
               End Sub)
     End Sub
 

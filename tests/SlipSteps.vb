@@ -21,15 +21,18 @@ Public Module SlipSteps
 
     ''' <summary>明細のセルに入力して次のセルへ進む</summary>
     Public Sub TypeCell(ByVal frm As frmH0314MH, ByVal intRow As Integer, ByVal strCell As String, ByVal strText As String)
-        With frm.mrsMeisai
-            .CurrentCellPosition = New CellPosition(intRow, strCell)
-            Pump(50)
-            Dim ed = fncEditor(frm.mrsMeisai)
-            ed.Text = strText
-            SelectionActions.MoveToNextCell.Execute(frm.mrsMeisai)
-            Pump(50)
-        End With
+        EditCell(frm, intRow, strCell).Text = strText
+        SelectionActions.MoveToNextCell.Execute(frm.mrsMeisai)
+        Pump(50)
     End Sub
+
+    ''' <summary>明細のセルへ移り、入力中のコントロールを返す</summary>
+    Public Function EditCell(ByVal frm As frmH0314MH, ByVal intRow As Integer, ByVal strCell As String) As NumericUpDownEditingControl
+        frm.mrsMeisai.Focus()
+        frm.mrsMeisai.CurrentCellPosition = New CellPosition(intRow, strCell)
+        Pump(50)
+        Return fncEditor(frm.mrsMeisai)
+    End Function
 
     Public Function fncEditor(ByVal ctl As Control) As NumericUpDownEditingControl
         For Each c As Control In ctl.Controls
