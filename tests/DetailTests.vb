@@ -26,6 +26,10 @@ Public Class DetailTests
                   Assert.Equal("4,050", frm.lblTDkei.Text)
                   Assert.Equal("2,500", frm.lblTUkei.Text)
                   Assert.Empty(Messages)
+                  'F3 中止で入力を消す
+                  Key(frm, Keys.F3)
+                  Assert.Equal(0, frm.mrsMeisai.RowCount)
+                  Assert.Equal("0", frm.lblTDkei.Text)
               End Sub)
     End Sub
 
