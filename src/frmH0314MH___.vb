@@ -19,17 +19,17 @@ Public Class frmH0314MH_設定
     Private Sub frmH0314MH_設定_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         'ボタンの割当
-        mrbn(2) = rbn4 : mrbn(3) = rbn5 : mrbn(4) = rbn6 : mrbn(5) = rbn7 : mrbn(6) = rbn8 : mrbn(7) = rbn12
-        ' Slot 7 is the rate row (rbn12, cmbUse12, cmbInit12, txtValue12), which sits between note
-        ' and processing date on screen. A slot number must point to the same row in all four
-        ' arrays.
-        mrbn(8) = rbn9 : mrbn(9) = rbn10 : mrbn(10) = rbn11
-        mcboUse(2) = cmbUse4 : mcboUse(3) = cmbUse5 : mcboUse(4) = cmbUse6 : mcboUse(5) = cmbUse7 : mcboUse(6) = cmbUse8 : mcboUse(7) = cmbUse12
-        mcboUse(8) = cmbUse9 : mcboUse(9) = cmbUse10 : mcboUse(10) = cmbUse11
-        mcboInit(2) = cmbInit4 : mcboInit(3) = cmbInit5 : mcboInit(4) = cmbInit6 : mcboInit(5) = cmbInit7 : mcboInit(6) = cmbInit8 : mcboInit(7) = cmbInit12
-        mcboInit(8) = cmbInit9 : mcboInit(9) = cmbInit10 : mcboInit(10) = cmbInit11
-        mtxtValue(2) = txtValue4 : mtxtValue(3) = txtValue5 : mtxtValue(4) = txtValue6 : mtxtValue(5) = txtValue7 : mtxtValue(6) = txtValue8 : mtxtValue(7) = txtValue12
-        mtxtValue(8) = txtValue9 : mtxtValue(9) = txtValue10 : mtxtValue(10) = txtValue11
+        mrbn(2) = rbn5 : mrbn(3) = rbn8 : mrbn(4) = rbn7 : mrbn(5) = rbn12 : mrbn(6) = rbn9 : mrbn(7) = rbn11
+        ' Slots 2-7 are the main screen's KeyCtrl numbers (store, note, staff, rate, processing
+        ' date, slip number); each points to the row whose label names that item. The rate row
+        ' (rbn12, cmbUse12, cmbInit12, txtValue12) sits between note and processing date on screen.
+        mrbn(8) = rbn4 : mrbn(9) = rbn6 : mrbn(10) = rbn10
+        mcboUse(2) = cmbUse5 : mcboUse(3) = cmbUse8 : mcboUse(4) = cmbUse7 : mcboUse(5) = cmbUse12 : mcboUse(6) = cmbUse9 : mcboUse(7) = cmbUse11
+        mcboUse(8) = cmbUse4 : mcboUse(9) = cmbUse6 : mcboUse(10) = cmbUse10
+        mcboInit(2) = cmbInit5 : mcboInit(3) = cmbInit8 : mcboInit(4) = cmbInit7 : mcboInit(5) = cmbInit12 : mcboInit(6) = cmbInit9 : mcboInit(7) = cmbInit11
+        mcboInit(8) = cmbInit4 : mcboInit(9) = cmbInit6 : mcboInit(10) = cmbInit10
+        mtxtValue(2) = txtValue5 : mtxtValue(3) = txtValue8 : mtxtValue(4) = txtValue7 : mtxtValue(5) = txtValue12 : mtxtValue(6) = txtValue9 : mtxtValue(7) = txtValue11
+        mtxtValue(8) = txtValue4 : mtxtValue(9) = txtValue6 : mtxtValue(10) = txtValue10
 
         With Me
             .MaximizeBox = False '最大化ボタンを無効にする

@@ -20,18 +20,22 @@ Public Class SettingsTests
         RunUi(Sub()
                   Dim frm = StartMain()
                   subPassWord(9999)
+                  Dim strDenp = XDocument.Load(mstrXml).Root.Element("Xml伝票番号").Value
+                  Dim strSDate As String = ""
                   AnswerDialog(Of frmH0314MH_設定)(Sub(f)
-                                                      f.cmbUse5.SelectedIndex = 1        '項目 3（備考）を使用しない
-                                                      f.txtValue7.Text = "85"            '項目 5（掛率）の初期値
+                                                      strSDate = f.txtValue9.Text        '処理日付の行
+                                                      f.cmbUse12.SelectedIndex = 1       '掛率の行：使用しない
+                                                      f.txtValue12.Text = "85"           '掛率の行：初期値
                                                       AnswerMessage(DialogResult.Yes)    'この設定に更新してもよろしいですか？
                                                       Key(f, Keys.F12)
                                                   End Sub)
                   subOpenSettings(frm)
-                  Dim strXml = File.ReadAllText(mstrXml)
-                  Assert.Contains("<Xml備考>備考 :,0000,", strXml)
-                  Assert.Contains(",      85,", strXml)
-                  Assert.False(frm.txtBiko.Visible)
-                  Assert.True(frm.txtTanto.Visible)
+                  Dim xml = XDocument.Load(mstrXml).Root
+                  Assert.Equal("1", strSDate)
+                  Assert.StartsWith("掛　率:,0000,0001,0003,0001,00000,      85,", xml.Element("Xml値引率").Value)
+                  Assert.Equal(strDenp, xml.Element("Xml伝票番号").Value)
+                  Assert.False(frm.txt値引率.Visible)
+                  Assert.True(frm.txtBiko.Visible)
                   Assert.Equal("85", frm.txt値引率.Text)
               End Sub)
     End Sub
@@ -47,12 +51,12 @@ Public Class SettingsTests
                   Assert.Equal("パスワードが違います。処理を終了します。", Messages.Last)
                   subPassWord(9999)
                   AnswerDialog(Of frmH0314MH_設定)(Sub(f)
-                                                      f.cmbUse5.SelectedIndex = 1
+                                                      f.cmbUse12.SelectedIndex = 1
                                                       Key(f, Keys.F1)
                                                   End Sub)
                   subOpenSettings(frm)
                   Assert.Equal(strBefore, File.ReadAllText(mstrXml))
-                  Assert.True(frm.txtBiko.Visible)
+                  Assert.True(frm.txt値引率.Visible)
               End Sub)
     End Sub
 
