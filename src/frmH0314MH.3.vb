@@ -439,7 +439,7 @@ Partial Public Class frmH0314MH
                         strMsg = "パスワードが違います。担当者入力できません"
                         MessageBox.Show(strMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         mblnERR_On = True
-                        Call fnc検索ByMasterGet(0, Nothing) '  マスタを呼ぶ
+                        Call fnc検索ByMasterGet(-14, Nothing) '  マスタを呼ぶ
                         ' ByMasterGet の CancelExit 分
                     End If
 
@@ -448,7 +448,7 @@ Partial Public Class frmH0314MH
         Else
             CntHP.mcntHP_NAME(9) = "担当者未登録"
             mblnERR_On = True
-            Call fnc検索ByMasterGet(0, Nothing) '  マスタを呼ぶ
+            Call fnc検索ByMasterGet(-14, Nothing) '  マスタを呼ぶ
         End If
 
 subExit:

@@ -409,7 +409,7 @@ Partial Public Class frmH0314MH
             .mdecSUKIN = udtSYOHN.mdecTEIKA
 
             '操作者
-            .mlngTANTOO = glngIni担当者
+            .mlngTANTOO = fncCheck_CLng(txtTanto.Text)
             .mintITAK = udtSYOHN.mintITAK             '委託区分
             .mintTOKUBAI = udtSYOHN.mintITAK          '特売区分
 

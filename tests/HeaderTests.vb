@@ -10,16 +10,18 @@ Public Class HeaderTests
                   PickMaster(2)
                   AnswerDialog(Of cls共通.mFrmPassWord)(Sub(f) f.mintPassWord = 1111)
                   AnswerMessage(DialogResult.OK)
-                  AnswerDialog(Of frmMASTER_GET.mfrmMASTER_GET)(Sub(f) f.mblnOutFlag = False)
-                  Key(frm, Keys.ShiftKey)
-                  Key(frm, Keys.F1 Or Keys.Shift)
-                  Assert.Equal("パスワードが違います。担当者入力できません", Messages.Last)
-                  Assert.Equal("山田 太郎", frm.CntHP.mcntHP_NAME(9))
-
-                  PickMaster(2)
+                  '開き直した担当者検索で選び直す
+                  Dim strName As String = ""
+                  AnswerDialog(Of frmMASTER_GET.mfrmMASTER_GET)(Sub(f)
+                                                                     strName = frm.CntHP.mcntHP_NAME(9)
+                                                                     f.mblnOutFlag = True
+                                                                     f.mlngOutCD = 2
+                                                                 End Sub)
                   AnswerDialog(Of cls共通.mFrmPassWord)(Sub(f) f.mintPassWord = 1234)
                   Key(frm, Keys.ShiftKey)
                   Key(frm, Keys.F1 Or Keys.Shift)
+                  Assert.Equal("パスワードが違います。担当者入力できません", Messages.Last)
+                  Assert.Equal("山田 太郎", strName)
                   Assert.Equal("00002", frm.CntHP.mcntHP_NAME(8))
                   Assert.Equal("佐藤 花子", frm.CntHP.mcntHP_NAME(9))
                   Assert.Equal(2L, glngIni担当者)

@@ -29,7 +29,8 @@ Public Class SlipTests
         Try
             RunUi(Sub()
                       Dim frm = StartMain()
-                      '新規：2 行目は取消チェックで登録しない
+                      '新規：担当者は欄の 2、2 行目は取消チェックで登録しない
+                      frm.txtTanto.Text = "2"
                       EnterSlipNo(frm, "9201")
                       TypeCell(frm, 0, "JAN", "4900000000016")
                       TypeCell(frm, 0, "KOSU", "2")
@@ -44,7 +45,7 @@ Public Class SlipTests
                       Assert.Equal("伝票番号 :   9201 を新規登録しました。", frm.CntFP.mcntFPstrMsg)
                       Assert.Equal(0, frm.mrsMeisai.RowCount)
                       Assert.Equal("1:4900000000016:2", fncRows(9201))
-                      Assert.Equal("冬物", Sql("select MEMO from KAKUDOUP where DENP = 9201"))
+                      Assert.Equal("冬物:2", Sql("select MEMO || ':' || TANTOO from KAKUDOUP where DENP = 9201"))
                       Assert.Equal("1:2", Sql("select LABELNO || ':' || KOSU::int from TAGTR where SEQ = 9201 and GYO = 1"))
 
                       '変更：F11 で呼び出し、数量を直して行を足す
@@ -56,6 +57,7 @@ Public Class SlipTests
                       Assert.Equal(1D, Cel(frm, 0, "TAG"))
                       Assert.Equal(2D, Cel(frm, 0, "MAISU"))
                       Assert.Equal("冬物", frm.txtBiko.Text)
+                      Assert.Equal("2 佐藤 花子", frm.txtTanto.Text & " " & frm.lblTantoNM.Text)
                       TypeCell(frm, 0, "KOSU", "3")
                       TypeCell(frm, 1, "JAN", "4900000000030")
                       TypeCell(frm, 1, "KOSU", "1")

@@ -20,18 +20,20 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub 未登録の担当者で起動すると担当者未登録と担当者検索が出る()
+    Public Sub 未登録の担当者で起動すると担当者未登録と担当者検索が出て選んだ担当者になる()
         RunUi(Sub()
-                  Dim blnSearch As Boolean = False
+                  Dim strName As String = ""
                   AnswerDialog(Of frmMASTER_GET.mfrmMASTER_GET)(Sub(f)
-                                                                     blnSearch = (f.mintInMaster = 0)
+                                                                     strName = Application.OpenForms.OfType(Of frmH0314MH).First().CntHP.mcntHP_NAME(9)
+                                                                     Assert.Equal(14, f.mintInMaster)
                                                                      f.mblnOutFlag = True
-                                                                     f.mlngOutCD = 1
-                                                                     f.mstrOutNM = "山田 太郎"
+                                                                     f.mlngOutCD = 2
                                                                  End Sub)
+                  AnswerDialog(Of cls共通.mFrmPassWord)(Sub(f) f.mintPassWord = 1234)
                   Dim frm = StartMain("Xml担当者", "77")
-                  Assert.True(blnSearch)
-                  Assert.Equal("担当者未登録", frm.CntHP.mcntHP_NAME(9))
+                  Assert.Equal("担当者未登録", strName)
+                  Assert.Equal("佐藤 花子", frm.CntHP.mcntHP_NAME(9))
+                  Assert.Equal(2L, glngIni担当者)
               End Sub)
     End Sub
 
