@@ -210,8 +210,8 @@ Public Class frmHinban
     End Sub
 
     Private Sub dgvJanList_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvJanList.CellContentClick
-        ' Header clicks come with RowIndex -1.
-        If e.RowIndex < 0 Then Exit Sub
+        ' Header clicks come with RowIndex -1. Only a click on the tick column flips the tick.
+        If e.RowIndex < 0 OrElse dgvJanList.Columns(e.ColumnIndex).Name <> "chkSelect" Then Exit Sub
         ' The grid is read-only, so the tick is flipped here in code. CBool of an empty cell gives
         ' False, so the first click ticks it.
         Dim blnValue As Boolean = CBool(Me.dgvJanList.Rows(e.RowIndex).Cells("chkSelect").Value)

@@ -335,8 +335,9 @@ Public Class frmKisetu
     Private Sub dgvJanList_CellContentClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvJanList.CellContentClick
         Dim bolChecked As Boolean
 
-        ' A negative row index means the header was clicked, which has no tick cell.
-        If e.RowIndex < 0 Then Exit Sub
+        ' A negative row index means the header was clicked, which has no tick cell. Clicks on
+        ' other columns leave the tick as it is.
+        If e.RowIndex < 0 OrElse dgvJanList.Columns(e.ColumnIndex).Name <> "chkSelect" Then Exit Sub
 
         ' The grid and the tick column are both read-only, so a click never toggles the box by
         ' itself. This handler flips it instead. CBool of an unset cell gives False, so the first

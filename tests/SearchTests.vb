@@ -8,6 +8,12 @@ Public Class SearchTests
                                 Select(Function(i) dgv.Rows(i).Cells("CD").Value.ToString))
     End Function
 
+    ''' <summary>一覧のセルの中身をクリック</summary>
+    Private Sub subClickCell(ByVal dgv As DataGridView, ByVal strColumn As String, ByVal intRow As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(dgv, {New DataGridViewCellEventArgs(dgv.Columns(strColumn).Index, intRow)})
+    End Sub
+
     <Fact>
     Public Sub 品番検索で見つけた商品を明細に足す()
         RunUi(Sub()
@@ -40,6 +46,11 @@ Public Class SearchTests
                                                  f.txtMaker.Text = "501"
                                                  f.txtHinban.Text = "BL-100"
                                                  Key(f.txtHinban, Keys.Enter)
+                                                 '選択欄のクリックだけがチェックを切り替える
+                                                 subClickCell(f.dgvJanList, "NM", 0)
+                                                 Assert.Equal("4900000000023,4900000000016", fncTicked(f.dgvJanList))
+                                                 subClickCell(f.dgvJanList, "chkSelect", 0)
+                                                 Assert.Equal("4900000000016", fncTicked(f.dgvJanList))
                                                  f.txtHinban.Text = "XX-999"
                                                  Key(f.txtHinban, Keys.Enter)
                                                  Assert.Equal("該当の商品データはありません", f.lblMessage.Text)
@@ -73,6 +84,8 @@ Public Class SearchTests
                                                  f.txtKisetuF.Text = "3"
                                                  f.txtKisetuT.Text = "3"
                                                  Key(f.txtKisetuT, Keys.Enter)
+                                                 Assert.Equal("4900000000030", fncTicked(f.dgvJanList))
+                                                 subClickCell(f.dgvJanList, "NM", 0)
                                                  Assert.Equal("4900000000030", fncTicked(f.dgvJanList))
                                                  f.txtKisetuT.Text = "4"
                                                  Key(f.txtKisetuT, Keys.Enter)
