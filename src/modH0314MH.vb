@@ -744,12 +744,12 @@ Module modH0314MH
         End With
         strSQL = strSQL & "  and A.KAISYA = B.KAISYA(+)"
 
-        ' When the option is 1, product names join to the store-0 rows of SYOHN. Otherwise they
-        ' join to the rows of the slip's own store.
+        ' When the option is 1, product names join to the rows of the slip's own store. Otherwise
+        ' they join to the store-0 (head office) rows of SYOHN.
         If gintSyohnTenpoLock = 1 Then
-            strSQL = strSQL & "  and 0 = B.TENPO(+)"
-        Else
             strSQL = strSQL & "  and A.TENPO  = B.TENPO(+)"
+        Else
+            strSQL = strSQL & "  and 0 = B.TENPO(+)"
         End If
 
         strSQL = strSQL & "  and A.JAN    = B.CD(+)"

@@ -47,7 +47,10 @@ Public Class PrintTests
     <Fact>
     Public Sub 商品の無い行も印刷し行の無い伝票は印刷しない()
         subCleanUp()
-        Sql("insert into KAKUDOUP (KAISYA, S_DATE, TENPO, KUBN, DENP, GYO, JAN, KOSU) values (1, " & Format(Today, "yyyyMMdd") & ", 1, 1, 9402, 1, 4900000000054, 7)")
+        Sql("insert into KAKUDOUP (KAISYA, S_DATE, TENPO, KUBN, DENP, GYO, JAN, KOSU) values (1, " & Format(Today, "yyyyMMdd") & ", 1, 1, 9402, 1, 4900000000054, 7)" &
+            ", (1, " & Format(Today, "yyyyMMdd") & ", 1, 1, 9402, 2, 4900000000016, 1)")
+        '店舗別商品マスターなし: 商品名は本部（店舗 0）の行から
+        Sql("update SNAME set VALUE1 = 0 where MAIN = 999 and SUB = 40")
         Try
             RunUi(Sub()
                       Dim frm = StartMain()
@@ -61,8 +64,9 @@ Public Class PrintTests
                                                    f.btnBack.PerformClick()
                                                End Sub)
                       Key(frm, Keys.F9)
-                      Assert.Equal(1, intLines)
+                      Assert.Equal(2, intLines)
                       Assert.Equal(" ", gdtbPrint.Rows(0)("JAN_NM"))
+                      Assert.Equal("ブラウス 白 M 本部", gdtbPrint.Rows(1)("JAN_NM"))
                       Assert.Contains("4900000000054", strText)
 
                       gobjKAKUDOUP.mudtKEY.mintDENP = 9499
@@ -70,6 +74,7 @@ Public Class PrintTests
                       Assert.Equal("印刷する伝票はありません。", Messages.Last)
                   End Sub)
         Finally
+            Sql("update SNAME set VALUE1 = 1 where MAIN = 999 and SUB = 40")
             subCleanUp()
         End Try
     End Sub

@@ -23,7 +23,7 @@ Namespace frmSYOHN_SELECT
         Public mbln初期表示 As Boolean
         ''' <summary>True = 税込売価を表示</summary>
         Public mblnTaxMode As Boolean
-        ''' <summary>1 = 店舗 0 の商品を使う</summary>
+        ''' <summary>0 = 本部（店舗 0）の商品を使う　1 = 指定された店舗の商品を使う</summary>
         Public mintSyohnTenpoLock As Integer
 
         Public mblnOutFlag As Boolean
@@ -53,7 +53,7 @@ Namespace frmSYOHN_SELECT
 
         Private ReadOnly Property pTenpo As Integer
             Get
-                Return If(mintSyohnTenpoLock = 1, 0, mintInTENPO)
+                Return If(mintSyohnTenpoLock = 1, mintInTENPO, 0)
             End Get
         End Property
 

@@ -57,7 +57,7 @@ Namespace clsSYOHN
         Public mcnnMate As NpgsqlConnection
         Public mobjcommDB As clsCommDB.mclsCommDB
         Public mudtSYOHN() As Data = New Data(0) {}
-        ''' <summary>1 = 店舗 0 の商品行を読む</summary>
+        ''' <summary>0 = 本部（店舗 0）の商品行を読む　1 = 指定された店舗の行を読む</summary>
         Public mintSyohnTenpoLock As Integer
 
         Public Sub sub商品_Clear_All()
@@ -68,7 +68,7 @@ Namespace clsSYOHN
         Public Function fnc商品_get() As Boolean
             Dim udt As Data = mudtSYOHN(0)
             Dim row As DataRow = fncRow(mcnnMate, "select * from SYOHN where KAISYA = @p0 and TENPO = @p1 and CD = @p2",
-                                        udt.mintKAISYA, If(mintSyohnTenpoLock = 1, 0, udt.mintTENPO), udt.mlngCD)
+                                        udt.mintKAISYA, If(mintSyohnTenpoLock = 1, udt.mintTENPO, 0), udt.mlngCD)
             If row Is Nothing Then Return False
             row("tenpo") = udt.mintTENPO      '店舗は呼出し側の値のまま
             mudtSYOHN(0) = fncRowToData(row, udt)
