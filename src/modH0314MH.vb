@@ -391,7 +391,7 @@ Module modH0314MH
                     Dim dteTO As Date = Date.Parse(Format(gintLockDate, "0000/00/00"))
                     dteFROM = dteFROM.AddDays(1)    'LOCKの翌日
                     dteTO = dteTO.AddMonths(1)      'LOCKの１か月後
-                    gstrUnLockFrom = CStr(dteFROM)  '比較日付に入れる
+                    gstrUnLockFrom = Format(dteFROM, "yyyyMMdd")  '比較日付に入れる
                     ' The end of the editable window is the last day of the month that holds the
                     ' day after the lock. A lock on a month's last day opens the whole next month;
                     ' a lock mid-month opens only the rest of that month.
@@ -401,7 +401,7 @@ Module modH0314MH
                 End If
                 ' The default of 100 lines stays unless this branch replaces it.
                 If 0 < .mudtSYSTM(0).mintSIDENGYO Then
-                    gintMAX仕入伝票行 = .mudtSYSTM(0).mintIDDENGYO
+                    gintMAX仕入伝票行 = .mudtSYSTM(0).mintSIDENGYO
                 End If
             Else
                 Return "システムマスター情報の取得に失敗しました。強制終了します。"

@@ -80,7 +80,7 @@ Public Class HeaderTests
                       Dim frm = StartMain()
                       frm.txtSDate.Text = "2026/11/15"
                       Validated(frm.txtSDate)
-                      Assert.Equal("仕入ロック日 2026/12/01 ～ 20261231以外は入力出来ません", Messages.Last)
+                      Assert.Equal("仕入ロック日 20261201 ～ 20261231以外は入力出来ません", Messages.Last)
                       Messages.Clear()
                       frm.txtSDate.Text = "2026/12/20"
                       Validated(frm.txtSDate)

@@ -15,6 +15,7 @@ Public Class StartTests
                   Assert.Equal("格下伝票入力", frm.CntHP.mcntHP_NAME(0))
                   Assert.Equal(Format(Today, "yyyy/MM/dd"), frm.txtSDate.Text)
                   Assert.Equal("70", frm.txt値引率.Text)
+                  Assert.Equal(100, gintMAX仕入伝票行)                    '仕入伝票行数（移動伝票行数は 50）
                   Assert.Empty(Messages)
               End Sub)
     End Sub
