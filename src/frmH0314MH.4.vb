@@ -205,7 +205,7 @@ Partial Public Class frmH0314MH
 
         Catch ex As Exception
             'ファイルを閉じる
-            sr.Close()
+            If sr IsNot Nothing Then sr.Close()
 
             Dim strErrMsg As String
             strErrMsg = "運用設定情報の取得エラー" & vbCrLf & _
@@ -728,7 +728,6 @@ Partial Public Class frmH0314MH
         ' same order as the table rows.
         txtTenpo.Text = gdtbTENPO.Rows(cboTenpo.SelectedIndex)("CD").ToString
         lblTenpoNM.Text = gdtbTENPO.Rows(cboTenpo.SelectedIndex)("NM").ToString
-        cboTenpo.Width -= lblTenpoNM.Width
         txtTanto.Focus()
     End Sub
     Private Sub cboTanto_DropDown(sender As Object, e As EventArgs) Handles cboTanto.DropDown

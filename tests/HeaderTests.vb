@@ -46,6 +46,31 @@ Public Class HeaderTests
               End Sub)
     End Sub
 
+    ''' <summary>コンボの一覧を開いて選び、閉じる（.NET のイベントの順）。閉じた直後の幅を返す</summary>
+    Private Function fncPickCombo(ByVal cbo As ComboBox, ByVal intIndex As Integer) As Integer
+        For Each strEvent In {"OnDropDown", "OnSelectionChangeCommitted", "OnDropDownClosed"}
+            If strEvent = "OnSelectionChangeCommitted" Then cbo.SelectedIndex = intIndex
+            GetType(ComboBox).GetMethod(strEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cbo, {EventArgs.Empty})
+        Next
+        fncPickCombo = cbo.Width
+        Pump(50)
+    End Function
+
+    <Fact>
+    Public Sub 店舗と担当者のコンボで選ぶと名前が入りコンボの幅は元に戻る()
+        RunUi(Sub()
+                  Dim frm = StartMain()
+                  Dim intTenpoWidth = frm.cboTenpo.Width
+                  Dim intTantoWidth = frm.cboTanto.Width
+                  Assert.Equal(intTenpoWidth, fncPickCombo(frm.cboTenpo, 1))
+                  Assert.Equal(intTantoWidth, fncPickCombo(frm.cboTanto, 1))
+                  Assert.Equal("2", frm.txtTenpo.Text)
+                  Assert.Equal("駅前店", frm.lblTenpoNM.Text)
+                  Assert.Equal("2", frm.txtTanto.Text)
+                  Assert.Equal("佐藤 花子", frm.lblTantoNM.Text)
+              End Sub)
+    End Sub
+
     <Fact>
     Public Sub 未登録の店舗と空の項目と既存の伝票は明細へ進まない()
         Sql("insert into KAKUDOUP (KAISYA, S_DATE, TENPO, KUBN, DENP, GYO) values (1, " & Format(Today, "yyyyMMdd") & ", 1, 1, 9100, 1)")
