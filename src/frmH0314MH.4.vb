@@ -190,9 +190,10 @@ Partial Public Class frmH0314MH
         Dim objSer = New XmlSerializer(GetType(XmlData))
         ' Read with Encoding.Default, the system ANSI code page, so the XML file must be saved in
         ' that encoding.
-        Dim sr As StreamReader = New StreamReader(strPath, System.Text.Encoding.Default)
+        Dim sr As StreamReader = Nothing
 
         Try
+            sr = New StreamReader(strPath, System.Text.Encoding.Default)
             'XMLファイルから読み込み、逆シリアル化する
             mXml画面定義 = CType(objSer.Deserialize(sr), XmlData)
             'ファイルを閉じる
@@ -745,7 +746,6 @@ Partial Public Class frmH0314MH
         txtTanto.Text = gdtbTANTO.Rows(cboTanto.SelectedIndex)("CD").ToString
         lblTantoNM.Text = gdtbTANTO.Rows(cboTanto.SelectedIndex)("NM").ToString
 
-        cboTanto.Width -= lblTantoNM.Width
         txtBiko.Focus()
     End Sub
 

@@ -1,4 +1,5 @@
 Option Strict Off
+Imports System.IO
 
 ''' <summary>起動（ジョブ 1）</summary>
 Public Class StartTests
@@ -18,6 +19,31 @@ Public Class StartTests
                   Assert.Equal(100, gintMAX仕入伝票行)                    '仕入伝票行数（移動伝票行数は 50）
                   Assert.Empty(Messages)
               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 画面定義が無いとエラーを出して止まり例外では落ちない()
+        '画面定義の無い実行フォルダを作って別のプロセスで起動する（メッセージの後の End はプロセスを終える）
+        Dim strFrom = AppDomain.CurrentDomain.BaseDirectory
+        Dim strDir = Path.Combine(Path.GetTempPath(), "H0314MH_画面定義なし")
+        If Directory.Exists(strDir) Then Directory.Delete(strDir, True)
+        Directory.CreateDirectory(Path.Combine(strDir, "INI"))
+        For Each strFile In Directory.GetFiles(strFrom, "*.dll").Concat(Directory.GetFiles(strFrom, "*.exe"))
+            File.Copy(strFile, Path.Combine(strDir, Path.GetFileName(strFile)))
+        Next
+        Dim doc = XDocument.Load(Path.Combine(strFrom, "INI", "端末設定.xml"))
+        doc.Root.Element("Xmlオラクル").Value = C_TEST_DB
+        doc.Save(Path.Combine(strDir, "INI", "端末設定.xml"))
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(strDir, "H0314MH.exe") & """") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Using prc = Diagnostics.Process.Start(psi)
+            '「運用設定情報の取得エラー」のメッセージが閉じられるのを待ったままになる
+            Dim blnExited = prc.WaitForExit(15000)
+            If Not blnExited Then prc.Kill()
+            Dim strOut = prc.StandardOutput.ReadToEnd() & prc.StandardError.ReadToEnd()
+            Assert.False(blnExited, strOut)
+            Assert.DoesNotContain("Exception", strOut)
+        End Using
     End Sub
 
     <Fact>
