@@ -219,7 +219,7 @@ Partial Public Class frmH0314MH
 
             Case "KOSU"
                 decWork = Val(strCellValue)
-                If mblnChk_Cancel = False AndAlso decWork < -9999.99 Or 9999.99 < decWork Then
+                If mblnChk_Cancel = False AndAlso (decWork < -9999.99 Or 9999.99 < decWork) Then
                     strRet = "数量が大き過ぎます。  " & strCellValue
                     Call MessageBox.Show(strRet, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return -1
