@@ -48,10 +48,11 @@ Public Class HeaderTests
 
     ''' <summary>コンボの一覧を開いて選び、閉じる（.NET のイベントの順）。閉じた直後の幅を返す</summary>
     Private Function fncPickCombo(ByVal cbo As ComboBox, ByVal intIndex As Integer) As Integer
-        For Each strEvent In {"OnDropDown", "OnSelectionChangeCommitted", "OnDropDownClosed"}
-            If strEvent = "OnSelectionChangeCommitted" Then cbo.SelectedIndex = intIndex
-            GetType(ComboBox).GetMethod(strEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cbo, {EventArgs.Empty})
-        Next
+        Dim subRaise = Sub(strEvent As String) GetType(ComboBox).GetMethod(strEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cbo, {EventArgs.Empty})
+        subRaise("OnDropDown")
+        cbo.SelectedIndex = intIndex
+        subRaise("OnSelectionChangeCommitted")
+        subRaise("OnDropDownClosed")
         fncPickCombo = cbo.Width
         Pump(50)
     End Function
