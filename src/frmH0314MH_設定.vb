@@ -88,7 +88,7 @@ Public Class frmH0314MH_設定
     End Sub
 
 
-    Private Sub FrmMT1205_設定_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmH0314MH_設定_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Keys.F1 is 112, so subtracting 111 turns F1..F12 into 1..12, the same numbers as F終了,
         ' F中止 and F実行 (F12 = 123 becomes 12).
         If (CType(e.KeyCode, Integer) >= Keys.F1 And CType(e.KeyCode, Integer) <= Keys.F12) Then
@@ -96,7 +96,7 @@ Public Class frmH0314MH_設定
         End If
     End Sub
 
-    Private Sub frmH0314MH_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
+    Private Sub frmH0314MH_設定_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
 
     End Sub
     ''' <summary>

@@ -358,11 +358,11 @@ Public Class frmKisetu
     Private Sub Search_View()
         Dim strSQL As String = MakeSQL_JanList()
         Dim dtblJanList As DataTable = New DataTable()
-        Dim strCheck As Boolean
+        Dim blnCheck As Boolean
 
-        strCheck = gobjKAKUDOUP.FncSQL_DataTable_EXEC(dtblJanList, strSQL)
+        blnCheck = gobjKAKUDOUP.FncSQL_DataTable_EXEC(dtblJanList, strSQL)
 
-        If strCheck = True Then
+        If blnCheck = True Then
             If dtblJanList.Rows.Count > 0 Then
                 Me.dgvJanList.DataSource = dtblJanList
                 ' The tick column has no DataPropertyName, so ticks live only in the grid cells.

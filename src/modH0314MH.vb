@@ -637,7 +637,7 @@ Module modH0314MH
     Public Function fncPrint(ByVal CntFP As cntFkeyPanel.cntFkeyPanel, ByVal strSQL As String) As Boolean
 
         Dim lngRetVal As Integer = -1
-        Dim rString As rptSITZ
+        Dim objReport As rptSITZ
         Dim strMSG As String = ""
 
         CntFP.mcntFPstrMsg = " 印刷データ収集中・・・"
@@ -672,13 +672,13 @@ Module modH0314MH
 
         '印刷処理
         '============================================================
-        rString = New rptSITZ
-        rString.DataSource = gdtbPrint
+        objReport = New rptSITZ
+        objReport.DataSource = gdtbPrint
         ' Orientation must be set before Run so the pages are laid out in landscape.
-        rString.Document.Printer.Landscape = True '横に印刷
+        objReport.Document.Printer.Landscape = True '横に印刷
         ' The viewer is given the document before Run, so it shows the pages as they are built.
-        My.Forms.frmView.Viewer1.Document = rString.Document
-        rString.Run()
+        My.Forms.frmView.Viewer1.Document = objReport.Document
+        objReport.Run()
 
         CntFP.mcntFPintPbar(1) = 100
         CntFP.cntsubFP_Disp(6)
