@@ -34,8 +34,8 @@ Partial Public Class frmH0314MH
 
 
 #Region "変数"
-	Dim mblnFkeyUse(24) As Boolean
-	Dim mctrlKey(7) As System.Windows.Forms.Control
+	Dim mblnFkeyUse(C_MAX_Fkey) As Boolean
+	Dim mctrlKey(C_MAX_項目) As System.Windows.Forms.Control
 	Private mblnDoubleAction As Boolean = False
 	Private mblnModeASP As Boolean = False         'True:ASP M用 False:通常
 #End Region
@@ -173,7 +173,7 @@ Partial Public Class frmH0314MH
 		pnlKey.Enabled = True
 		' 99999 means no fixed store. Any other value locks the store to that code and starts
 		' input at the person in charge.
-		If gintIni処理店舗 <> 99999 Then	'特定店舗の時の対応
+		If gintIni処理店舗 <> C_本部店舗 Then	'特定店舗の時の対応
 			txtTenpo.Text = gintIni処理店舗.ToString
 			txtTenpo.Enabled = False
 			lblTenpoNM.Text = fncGetNM_MyTable(gdtbTENPO, gintIni処理店舗)
@@ -213,7 +213,7 @@ Partial Public Class frmH0314MH
 
 		' Index 0 of mblnFkeyUse is never used. The array is sized 24 so that indices 1 to 24
 		' exist.
-		For intCnt = 1 To 24
+		For intCnt = 1 To C_MAX_Fkey
 			CntFP.mcntFPintF_FUNC(intCnt) = mblnFkeyUse(intCnt)
 		Next
 
@@ -251,7 +251,7 @@ Partial Public Class frmH0314MH
 
 				' The store fields are unlocked only when no fixed store is set, which matches
 				' subInitDB.
-				If gintIni処理店舗 = 99999 Then
+				If gintIni処理店舗 = C_本部店舗 Then
 					If Not .txtTenpo.Enabled Then .txtTenpo.Enabled = True
 					If Not .cboTenpo.Enabled Then .cboTenpo.Enabled = True
 				End If
@@ -263,24 +263,24 @@ Partial Public Class frmH0314MH
 			End With
 
 			'初期には使用可能なｷｰを設定
-			mblnFkeyUse(1) = True		'終了
-			mblnFkeyUse(3) = True		'クリア
-			mblnFkeyUse(5) = False		'挿入
-			mblnFkeyUse(4) = False		'削除
-			mblnFkeyUse(6) = True		'条件
-			mblnFkeyUse(7) = True		'前ページ
-			mblnFkeyUse(8) = True		'次ページ
+			mblnFkeyUse(F終了) = True
+			mblnFkeyUse(F中止) = True
+			mblnFkeyUse(Fフリー) = False
+			mblnFkeyUse(F季節) = False
+			mblnFkeyUse(F新規) = True
+			mblnFkeyUse(F変更) = True
+			mblnFkeyUse(F削除) = True
 			If genmMode = 処理Mode.新規 Then
-				mblnFkeyUse(9) = False	'読込
-				mblnFkeyUse(11) = False	'全て
+				mblnFkeyUse(F印刷) = False
+				mblnFkeyUse(F検索) = False
 			Else
-				mblnFkeyUse(9) = True	'読込
-				mblnFkeyUse(11) = True	'全て
+				mblnFkeyUse(F印刷) = True
+				mblnFkeyUse(F検索) = True
 			End If
-			mblnFkeyUse(12) = False	'登録
-			mblnFkeyUse(13) = True	'項目
-			' Label printing with F17 is turned off in ASP mode.
-			mblnFkeyUse(17) = Not mblnModeASP	 'ラベル１
+			mblnFkeyUse(F実行) = False
+			mblnFkeyUse(F担当) = True
+			' The settings key (second-row F5) is turned off in ASP mode.
+			mblnFkeyUse(F設定) = Not mblnModeASP
 
 			subFkey_Function()
 
@@ -354,7 +354,7 @@ Partial Public Class frmH0314MH
 		Else
 			' For keys 1 (終了), 3 (クリア) and 13 (項目) the exit check is turned off and the cancel
 			' flag is set. When e is False both are restored.
-			If intI = 1 Or intI = 3 Or intI = 13 Then
+			If intI = F終了 Or intI = F中止 Or intI = F担当 Then
 				NnsTextBox.NnsTextBox.NnsExitCheckSh = False
 				mblnChk_Cancel = True
 			End If

@@ -3,17 +3,17 @@ Partial Public Class frmH0314MH
 
     Private Sub CntFP_cntFkey_Down(ByVal e As Integer) Handles CntFP.cntFkey_Down
         Select Case e
-            Case 1      '----- [ﾌｧﾝｸｼｮﾝ区分 = 1] (終　　了)  PF1
+            Case F終了      '----- [ﾌｧﾝｸｼｮﾝ区分 = 1] (終　　了)  PF1
                 Me.Close()
 
-            Case 3      '----- [ﾌｧﾝｸｼｮﾝ区分 = 3] (再  入  力)  PF3
+            Case F中止      '----- [ﾌｧﾝｸｼｮﾝ区分 = 3] (再  入  力)  PF3
                 Call sub画面初期化(False)
                 CntFP.mcntFPstrMsg = ""
                 CntFP.cntsubFP_Disp(5)
                 Call subSetFocus_KeyControl()
 
 
-            Case 5      '----- [ﾌｧﾝｸｼｮﾝ区分 = 5] (抽出){PF5} FncText -----
+            Case Fフリー      '----- [ﾌｧﾝｸｼｮﾝ区分 = 5] (抽出){PF5} FncText -----
                 ' 新規でも更新でも行を追加したいときに処理できるため
 
 
@@ -46,7 +46,7 @@ Partial Public Class frmH0314MH
 
                 End If
 
-            Case 6      '----- [ﾌｧﾝｸｼｮﾝ区分 = 6] (条 件 解 除)  PF6
+            Case F新規      '----- [ﾌｧﾝｸｼｮﾝ区分 = 6] (条 件 解 除)  PF6
                 Call subInit_KeyControl(True)
 
                 genmMode = 処理Mode.新規
@@ -55,13 +55,13 @@ Partial Public Class frmH0314MH
                 txtDenp.Text = ""
 
                 ' Returning to new mode turns off slip call-up (F11) and print (F9).
-                mblnFkeyUse(11) = False
-                mblnFkeyUse(9) = False
+                mblnFkeyUse(F検索) = False
+                mblnFkeyUse(F印刷) = False
 
                 Call subFkey_Function()
                 Call subSetFocus_KeyControl()
 
-            Case 7      '----- [ﾌｧﾝｸｼｮﾝ区分 = 7] (変  　更)  PF7
+            Case F変更      '----- [ﾌｧﾝｸｼｮﾝ区分 = 7] (変  　更)  PF7
                 Dim objPassWard As FrmPassWard.frmPassW
                 objPassWard = Nothing
 
@@ -78,12 +78,12 @@ Partial Public Class frmH0314MH
                     Call sub処理区分画面設定(genmMode)
 
                     ' F11 (slip call-up) is usable only in change and delete modes.
-                    mblnFkeyUse(11) = True
+                    mblnFkeyUse(F検索) = True
                     Call subFkey_Function()
                     Call subSetFocus_KeyControl()
                 End If
 
-            Case 8      '----- [ﾌｧﾝｸｼｮﾝ区分 = 8] (削  　除)  PF8
+            Case F削除      '----- [ﾌｧﾝｸｼｮﾝ区分 = 8] (削  　除)  PF8
                 Dim objPassWard As FrmPassWard.frmPassW
                 objPassWard = Nothing
 
@@ -98,12 +98,12 @@ Partial Public Class frmH0314MH
                     genmMode = 処理Mode.削除
                     Call sub処理区分画面設定(genmMode)
 
-                    mblnFkeyUse(11) = True
+                    mblnFkeyUse(F検索) = True
                     Call subFkey_Function()
                     Call subSetFocus_KeyControl()
                 End If
 
-            Case 9      '----- [ﾌｧﾝｸｼｮﾝ区分 = 9] (印　　刷)  PF9
+            Case F印刷      '----- [ﾌｧﾝｸｼｮﾝ区分 = 9] (印　　刷)  PF9
                 Dim strMsg As String
                 Dim strSQL As String
 
@@ -136,7 +136,7 @@ Partial Public Class frmH0314MH
                 CntFP.cntsubFP_Disp(5)
                 Call subSetFocus_KeyControl()
 
-            Case 11     ' F11　呼出用
+            Case F検索     ' F11　呼出用
 
                 ' 変更と削除のときは 伝票番号を表示後のデータにする
 
@@ -150,7 +150,7 @@ Partial Public Class frmH0314MH
                     End If
                 End If
 
-            Case 12     '----- [ﾌｧﾝｸｼｮﾝ区分 = 12] (実　　行)  PF12
+            Case F実行     '----- [ﾌｧﾝｸｼｮﾝ区分 = 12] (実　　行)  PF12
                 Dim strmsg As String
                 Dim blnFncDB As Boolean      ' 実行結果用
                 Dim strSQL As String
@@ -209,7 +209,7 @@ Partial Public Class frmH0314MH
                 ' flag never stays set after a run.
                 mblnDoubleAction = False
 
-            Case 13     '----- [ﾌｧﾝｸｼｮﾝ区分 = 13] (条件選択)  PF13
+            Case F担当     '----- [ﾌｧﾝｸｼｮﾝ区分 = 13] (条件選択)  PF13
                 ' The flag is cleared first so that subTANTO_Get runs its check instead of
                 ' skipping it.
                 mblnChk_Cancel = False
@@ -218,9 +218,9 @@ Partial Public Class frmH0314MH
                 CntFP.cntsubFP_Disp(1)
                 Call subSetFocus_KeyControl()
 
-            Case 15     '----- [ﾌｧﾝｸｼｮﾝ区分 = 15] ()  PF15
+            Case F印刷ｸﾘｱ     '----- [ﾌｧﾝｸｼｮﾝ区分 = 15] ()  PF15
 
-            Case 17     '----- [ﾌｧﾝｸｼｮﾝ区分 = 17] (設　　定)  PF17
+            Case F設定     '----- [ﾌｧﾝｸｼｮﾝ区分 = 17] (設　　定)  PF17
                 Dim frmS As frmH0314MH_設定
                 frmS = New frmH0314MH_設定()
                 Call frmS.ShowDialog()
@@ -241,7 +241,7 @@ Partial Public Class frmH0314MH
                 CntFP.cntsubFP_Disp(1)
                 Call subSetFocus_KeyControl()
 
-            Case 4
+            Case F季節
                 Dim frmSelect As frmKisetu
                 Dim intCurrentrow As Integer
                 frmSelect = New frmKisetu(txtTenpo.Text)
@@ -296,12 +296,12 @@ Partial Public Class frmH0314MH
         With mXml画面定義
             ' The item indexes do not follow the property order: 2 is store, 4 is operator, 3 is
             ' note, then 5, 6 and 7.
-            .Xml店舗 = fncMake1Line(gudt項目Data(2))
-            .Xml担当者 = fncMake1Line(gudt項目Data(4))
-            .Xml備考 = fncMake1Line(gudt項目Data(3))
-            .Xml値引率 = fncMake1Line(gudt項目Data(5))
-            .Xml処理日付 = fncMake1Line(gudt項目Data(6))
-            .Xml伝票番号 = fncMake1Line(gudt項目Data(7))
+            .Xml店舗 = fncMake1Line(gudt項目Data(KeyCtrl.店舗))
+            .Xml担当者 = fncMake1Line(gudt項目Data(KeyCtrl.担当者))
+            .Xml備考 = fncMake1Line(gudt項目Data(KeyCtrl.備考))
+            .Xml値引率 = fncMake1Line(gudt項目Data(KeyCtrl.値引率))
+            .Xml処理日付 = fncMake1Line(gudt項目Data(KeyCtrl.処理日付))
+            .Xml伝票番号 = fncMake1Line(gudt項目Data(KeyCtrl.伝票番号))
         End With
 
         ' シリアル化とストリームを閉じる
@@ -361,33 +361,33 @@ Partial Public Class frmH0314MH
 
         Select Case enmMode
             Case 処理Mode.新規
-                mblnFkeyUse(1) = False
-                mblnFkeyUse(3) = True
-                mblnFkeyUse(4) = True
-                mblnFkeyUse(5) = True
-                mblnFkeyUse(6) = False
-                mblnFkeyUse(7) = False
-                mblnFkeyUse(8) = False
-                mblnFkeyUse(9) = False
-                mblnFkeyUse(11) = False
-                mblnFkeyUse(12) = True
-                mblnFkeyUse(13) = False
-                mblnFkeyUse(17) = False
+                mblnFkeyUse(F終了) = False
+                mblnFkeyUse(F中止) = True
+                mblnFkeyUse(F季節) = True
+                mblnFkeyUse(Fフリー) = True
+                mblnFkeyUse(F新規) = False
+                mblnFkeyUse(F変更) = False
+                mblnFkeyUse(F削除) = False
+                mblnFkeyUse(F印刷) = False
+                mblnFkeyUse(F検索) = False
+                mblnFkeyUse(F実行) = True
+                mblnFkeyUse(F担当) = False
+                mblnFkeyUse(F設定) = False
 
 
             Case 処理Mode.変更, 処理Mode.削除
-                mblnFkeyUse(1) = False
-                mblnFkeyUse(3) = True
-                mblnFkeyUse(4) = True
-                mblnFkeyUse(5) = True
-                mblnFkeyUse(6) = False
-                mblnFkeyUse(7) = False
-                mblnFkeyUse(8) = False
-                mblnFkeyUse(9) = True
-                mblnFkeyUse(11) = False
-                mblnFkeyUse(12) = True
-                mblnFkeyUse(13) = False
-                mblnFkeyUse(17) = False
+                mblnFkeyUse(F終了) = False
+                mblnFkeyUse(F中止) = True
+                mblnFkeyUse(F季節) = True
+                mblnFkeyUse(Fフリー) = True
+                mblnFkeyUse(F新規) = False
+                mblnFkeyUse(F変更) = False
+                mblnFkeyUse(F削除) = False
+                mblnFkeyUse(F印刷) = True
+                mblnFkeyUse(F検索) = False
+                mblnFkeyUse(F実行) = True
+                mblnFkeyUse(F担当) = False
+                mblnFkeyUse(F設定) = False
         End Select
 
         Call subFkey_Function()

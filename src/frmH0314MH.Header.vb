@@ -76,89 +76,89 @@ Partial Public Class frmH0314MH
 
             ' Slots 0 and 1 start enabled. Slots not set here keep whatever mcntFP_Init left.
             .mcntFPintF_FUNC(0) = True
-            .mcntFPintF_FUNC(1) = True
+            .mcntFPintF_FUNC(F終了) = True
 
-            .mcntFPstrL_NAME(1) = "F1"
-            .mcntFPstrB_NAME(1) = "終了"
-            .mcntFPcolBColor(1) = System.Drawing.Color.LightCoral
-            .mcntFPcolFColor(1) = System.Drawing.Color.Black
+            .mcntFPstrL_NAME(F終了) = "F1"
+            .mcntFPstrB_NAME(F終了) = "終了"
+            .mcntFPcolBColor(F終了) = System.Drawing.Color.LightCoral
+            .mcntFPcolFColor(F終了) = System.Drawing.Color.Black
 
-            .mcntFPintF_FUNC(3) = False
-            .mcntFPstrL_NAME(3) = "F3"
-            .mcntFPstrB_NAME(3) = "中止"
-            .mcntFPcolBColor(3) = System.Drawing.Color.LightPink
-            .mcntFPcolFColor(3) = System.Drawing.Color.Red
+            .mcntFPintF_FUNC(F中止) = False
+            .mcntFPstrL_NAME(F中止) = "F3"
+            .mcntFPstrB_NAME(F中止) = "中止"
+            .mcntFPcolBColor(F中止) = System.Drawing.Color.LightPink
+            .mcntFPcolFColor(F中止) = System.Drawing.Color.Red
 
-            .mcntFPintF_FUNC(4) = False
-            .mcntFPstrL_NAME(4) = "F4"
-            .mcntFPstrB_NAME(4) = "季節検索"
-            .mcntFPcolBColor(4) = gcolB季節
-            .mcntFPcolFColor(4) = gcolF季節
+            .mcntFPintF_FUNC(F季節) = False
+            .mcntFPstrL_NAME(F季節) = "F4"
+            .mcntFPstrB_NAME(F季節) = "季節検索"
+            .mcntFPcolBColor(F季節) = gcolB季節
+            .mcntFPcolFColor(F季節) = gcolF季節
 
-            .mcntFPintF_FUNC(5) = False
-            .mcntFPstrL_NAME(5) = "F5"
-            .mcntFPstrB_NAME(5) = "品番検索"
-            .mcntFPcolBColor(5) = gcolBフリー
-            .mcntFPcolFColor(5) = gcolFフリー
+            .mcntFPintF_FUNC(Fフリー) = False
+            .mcntFPstrL_NAME(Fフリー) = "F5"
+            .mcntFPstrB_NAME(Fフリー) = "品番検索"
+            .mcntFPcolBColor(Fフリー) = gcolBフリー
+            .mcntFPcolFColor(Fフリー) = gcolFフリー
 
-            .mcntFPintF_FUNC(6) = False
-            .mcntFPstrL_NAME(6) = "F6"
-            .mcntFPstrB_NAME(6) = "新規"
-            .mcntFPcolBColor(6) = gcolB新規
-            .mcntFPcolFColor(6) = gcolF新規
+            .mcntFPintF_FUNC(F新規) = False
+            .mcntFPstrL_NAME(F新規) = "F6"
+            .mcntFPstrB_NAME(F新規) = "新規"
+            .mcntFPcolBColor(F新規) = gcolB新規
+            .mcntFPcolFColor(F新規) = gcolF新規
 
-            .mcntFPintF_FUNC(7) = False
-            .mcntFPstrL_NAME(7) = "F7"
-            .mcntFPstrB_NAME(7) = "変更"
-            .mcntFPcolBColor(7) = gcolB変更
-            .mcntFPcolFColor(7) = gcolF変更
+            .mcntFPintF_FUNC(F変更) = False
+            .mcntFPstrL_NAME(F変更) = "F7"
+            .mcntFPstrB_NAME(F変更) = "変更"
+            .mcntFPcolBColor(F変更) = gcolB変更
+            .mcntFPcolFColor(F変更) = gcolF変更
 
-            .mcntFPintF_FUNC(8) = False
-            .mcntFPstrL_NAME(8) = "F8"
-            .mcntFPstrB_NAME(8) = "削除"
-            .mcntFPcolBColor(8) = gcolB削除
-            .mcntFPcolFColor(8) = gcolF削除
+            .mcntFPintF_FUNC(F削除) = False
+            .mcntFPstrL_NAME(F削除) = "F8"
+            .mcntFPstrB_NAME(F削除) = "削除"
+            .mcntFPcolBColor(F削除) = gcolB削除
+            .mcntFPcolFColor(F削除) = gcolF削除
 
-            .mcntFPintF_FUNC(9) = False
-            .mcntFPstrL_NAME(9) = "F9"
-            .mcntFPstrB_NAME(9) = "印刷"
-            .mcntFPcolBColor(9) = gcolB印字
-            .mcntFPcolFColor(9) = gcolF印字
+            .mcntFPintF_FUNC(F印刷) = False
+            .mcntFPstrL_NAME(F印刷) = "F9"
+            .mcntFPstrB_NAME(F印刷) = "印刷"
+            .mcntFPcolBColor(F印刷) = gcolB印字
+            .mcntFPcolFColor(F印刷) = gcolF印字
 
-            .mcntFPintF_FUNC(11) = False
-            .mcntFPstrL_NAME(11) = "F11"
-            .mcntFPstrB_NAME(11) = "検索"
-            .mcntFPcolBColor(11) = System.Drawing.Color.LightGray
-            .mcntFPcolFColor(11) = System.Drawing.Color.Black
+            .mcntFPintF_FUNC(F検索) = False
+            .mcntFPstrL_NAME(F検索) = "F11"
+            .mcntFPstrB_NAME(F検索) = "検索"
+            .mcntFPcolBColor(F検索) = System.Drawing.Color.LightGray
+            .mcntFPcolFColor(F検索) = System.Drawing.Color.Black
 
-            .mcntFPintF_FUNC(12) = False
-            .mcntFPstrL_NAME(12) = "F12"
-            .mcntFPstrB_NAME(12) = "実行"
-            .mcntFPcolBColor(12) = System.Drawing.Color.WhiteSmoke
-            .mcntFPcolFColor(12) = System.Drawing.Color.DarkGreen
+            .mcntFPintF_FUNC(F実行) = False
+            .mcntFPstrL_NAME(F実行) = "F12"
+            .mcntFPstrB_NAME(F実行) = "実行"
+            .mcntFPcolBColor(F実行) = System.Drawing.Color.WhiteSmoke
+            .mcntFPcolFColor(F実行) = System.Drawing.Color.DarkGreen
 
             ' Slots above 12 form the second key row. Slot n is labeled F(n-12), for example slot
             ' 17 is "F5 ".
-            .mcntFPintF_FUNC(13) = True
-            .mcntFPstrL_NAME(13) = "F1 "
-            .mcntFPstrB_NAME(13) = "担当者"
-            .mcntFPcolBColor(13) = System.Drawing.Color.LightGray
-            .mcntFPcolFColor(13) = System.Drawing.Color.Black
+            .mcntFPintF_FUNC(F担当) = True
+            .mcntFPstrL_NAME(F担当) = "F1 "
+            .mcntFPstrB_NAME(F担当) = "担当者"
+            .mcntFPcolBColor(F担当) = System.Drawing.Color.LightGray
+            .mcntFPcolFColor(F担当) = System.Drawing.Color.Black
 
-            .mcntFPintF_FUNC(15) = False
-            .mcntFPstrL_NAME(15) = "F3 "
-            .mcntFPstrB_NAME(15) = "印刷ｸﾘｱ"
-            .mcntFPcolBColor(15) = System.Drawing.Color.LightPink
-            .mcntFPcolFColor(15) = System.Drawing.Color.Red
+            .mcntFPintF_FUNC(F印刷ｸﾘｱ) = False
+            .mcntFPstrL_NAME(F印刷ｸﾘｱ) = "F3 "
+            .mcntFPstrB_NAME(F印刷ｸﾘｱ) = "印刷ｸﾘｱ"
+            .mcntFPcolBColor(F印刷ｸﾘｱ) = System.Drawing.Color.LightPink
+            .mcntFPcolFColor(F印刷ｸﾘｱ) = System.Drawing.Color.Red
 
-            .mcntFPintF_FUNC(17) = True
-            .mcntFPstrL_NAME(17) = "F5 "
-            .mcntFPstrB_NAME(17) = "設定"
-            .mcntFPcolBColor(17) = System.Drawing.Color.LightGray
-            .mcntFPcolFColor(17) = System.Drawing.Color.Black
+            .mcntFPintF_FUNC(F設定) = True
+            .mcntFPstrL_NAME(F設定) = "F5 "
+            .mcntFPstrB_NAME(F設定) = "設定"
+            .mcntFPcolBColor(F設定) = System.Drawing.Color.LightGray
+            .mcntFPcolFColor(F設定) = System.Drawing.Color.Black
 
             ' Copies slots 1 to 24, so blnFkeyUse must have an upper bound of at least 24.
-            For intI = 1 To 24
+            For intI = 1 To C_MAX_Fkey
                 blnFkeyUse(intI) = .mcntFPintF_FUNC(intI)
             Next
         End With
@@ -475,7 +475,7 @@ Partial Public Class frmH0314MH
                     Case KeyCtrl.店舗
                         ' When gintIni処理店舗 is anything but 99999 it takes priority. Otherwise the
                         ' terminal's own store gintIni店舗 is used.
-                        If gintIni処理店舗 <> 99999 Then
+                        If gintIni処理店舗 <> C_本部店舗 Then
                             mctrlKey(intI).Text = gintIni処理店舗.ToString
                             lblTenpoNM.Text = fncGetNM_MyTable(gdtbTENPO, gintIni処理店舗)
                         Else

@@ -277,7 +277,7 @@ Partial Public Class frmH0314MH
             Call CntFP.cntsubFP_Disp(5)
 
             'Fキーの使用可・不可（全部OFF）
-            Call CntFP.cntsubFP_Focus(12)
+            Call CntFP.cntsubFP_Focus(F実行)
         End If
 
         '実行済の伝票の場合は、
@@ -287,7 +287,7 @@ Partial Public Class frmH0314MH
             ' Row colours also set DisabledBackColor, so they still show once the grid is disabled
             ' here.
             mrsMeisai.Enabled = False
-            mblnFkeyUse(12) = False
+            mblnFkeyUse(F実行) = False
             Call subFkey_Function()
 
         End If

@@ -2,7 +2,7 @@ Option Explicit On
 Imports GrapeCity.Win.MultiRow
 Public Class frmH0314MH_設定
 
-    Private Fkey(24) As Boolean                         'F1～F24 
+    Private Fkey(C_MAX_Fkey) As Boolean                         'F1～F24 
     Private mrbn(10) As RadioButton
     Private mcboUse(10) As ComboBox
     Private mcboInit(10) As ComboBox
@@ -75,7 +75,7 @@ Public Class frmH0314MH_設定
             .CntFP.mcntFPstrL_NAME(F実行) = "F12" : .CntFP.mcntFPstrB_NAME(F実行) = "実行"
             .CntFP.mcntFPcolBColor(F実行) = Color.WhiteSmoke : .CntFP.mcntFPcolFColor(F実行) = Color.DarkGreen
 
-            For lngcnt As Integer = 1 To 24
+            For lngcnt As Integer = 1 To C_MAX_Fkey
                 Fkey(lngcnt) = .CntFP.mcntFPintF_FUNC(lngcnt)
             Next
             .CntFP.cntsubFP_Disp(cntFkeyPanel86.FPclick.SETTING)
@@ -89,10 +89,9 @@ Public Class frmH0314MH_設定
 
 
     Private Sub frmH0314MH_設定_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' Keys.F1 is 112, so subtracting 111 turns F1..F12 into 1..12, the same numbers as F終了,
-        ' F中止 and F実行 (F12 = 123 becomes 12).
-        If (CType(e.KeyCode, Integer) >= Keys.F1 And CType(e.KeyCode, Integer) <= Keys.F12) Then
-            Me.CntFP.cntFkey_Down_Chk(CType(e.KeyCode, Integer) - 111)
+        ' F1..F12 become 1..12, the same numbers as F終了, F中止 and F実行.
+        If (e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F12) Then
+            Me.CntFP.cntFkey_Down_Chk(e.KeyCode - Keys.F1 + 1)
         End If
     End Sub
 
@@ -140,7 +139,7 @@ Public Class frmH0314MH_設定
     Private Sub subLoad設定()
 
         ' Only slots 2 through 7 are loaded here and written back in fnc設定実行.
-        For lngcnt As Integer = 2 To 7
+        For lngcnt As Integer = KeyCtrl.店舗 To KeyCtrl.伝票番号
             subSetComboBox(mcboUse(lngcnt), gudt項目Data(lngcnt).intLevel)
             subSetComboBox(mcboInit(lngcnt), gudt項目Data(lngcnt).intInit)
 
@@ -149,9 +148,9 @@ Public Class frmH0314MH_設定
             Select Case lngcnt
                 ' Store and staff show the ini values, not strNewSet, but saving writes them into
                 ' strNewSet.
-                Case 2
+                Case KeyCtrl.店舗
                     mtxtValue(lngcnt).Text = gintIni処理店舗.ToString
-                Case 4
+                Case KeyCtrl.担当者
                     mtxtValue(lngcnt).Text = glngIni担当者.ToString
                 Case Else
                     mtxtValue(lngcnt).Text = gudt項目Data(lngcnt).strNewSet
@@ -192,7 +191,7 @@ Public Class frmH0314MH_設定
             Return False
         End If
         '設定された条件セット
-        For lngcnt As Integer = 2 To 7
+        For lngcnt As Integer = KeyCtrl.店舗 To KeyCtrl.伝票番号
             With gudt項目Data(lngcnt)
                 ' Xor 1 undoes subSetComboBox. Index 0 (する) saves 1 and index 1 (しない) saves 0.
                 ' Both depend on the item order する, しない.
