@@ -507,12 +507,8 @@ Partial Public Class frmH0314MH
         Dim decUKINS As Decimal
         Dim intMrsRow As Integer
         Dim i As Integer
-        Dim strJanNm As String
         Dim intTenpo As Integer
-        Dim strJAN As String = ""
 
-
-        strJanNm = ""
 
         'サイズ計算、商品名称の取得
         intTenpo = fncCheck_CInt(txtTenpo.Text)

@@ -111,7 +111,6 @@ Partial Public Class frmH0314MH
 #Region "初期情報取得"
 	Private Sub subInitDB()
 		Dim strMsg As String
-		Dim intCnt As Integer
 
 		CntFP.mcntFPstrMsg = " 初期情報を取得中・・・  しばらくお待ち下さい"
 		CntFP.cntsubFP_Disp(5)
@@ -135,15 +134,12 @@ Partial Public Class frmH0314MH
 		Call subMF_Index_Get_Siire(Nothing)
 
 		''デフォルト色テーブルの設定
-		intCnt = 3
-		Call subMF_Index_Get_その他名(gdtb季節, intCnt, Nothing)
+		Call subMF_Index_Get_その他名(gdtb季節, 3, Nothing)
 		If gblnColorNameType = False Then
-			intCnt = 8
-			Call subMF_Index_Get_その他名(gdtbColor, intCnt, Nothing)
+			Call subMF_Index_Get_その他名(gdtbColor, 8, Nothing)
 		End If
 		If gblnSizeNameType = False Then
-			intCnt = 6
-			Call subMF_Index_Get_その他名(gdtbSIZE, intCnt, Nothing)
+			Call subMF_Index_Get_その他名(gdtbSIZE, 6, Nothing)
 		End If
 
 		' In ASP mode the printer is not checked and the printer labels are hidden.

@@ -404,7 +404,6 @@ Partial Public Class frmH0314MH
         ' フラグに応じて名前を返す。
         Dim strMsg As String
         Dim blnChk As Boolean
-        Dim lngCheck As Long
 
         Dim lngTANTO As Long     ' 担当者
 
@@ -488,16 +487,13 @@ subExit:
         ' Meisai データ
         Dim strMsg As String
         Dim strMsg1 As String
-        Dim strMsg2 As String
         Dim dr As DialogResult
-        Dim blnDB As Boolean         ' 実行結果用
 
         ' Nothing here gives False, so an unmatched mode returns False.
         Dim blnFunc As Boolean = Nothing
 
         strMsg = ""
         strMsg1 = ""
-        strMsg2 = ""
 
 
         ' 行数チェック
@@ -649,12 +645,10 @@ subExit:
     Private Sub Disp_SelectJan(ByVal frm As frmHinban)
         ' From 画面を に渡して表示
         Dim intCount As Integer
-        Dim strWork As String
         Dim wCls As clsSYOHN.mclsSYOHN.Data
 
         wCls = Nothing
         intCount = 0
-        strWork = ""
 
         ' 行追加用に変更  チェックを見る
         For j = 0 To frm.dgvJanList.RowCount - 1
@@ -685,7 +679,7 @@ subExit:
                     ' These conversions need every numeric cell to hold a value. A DBNull cell
                     ' throws here.
                     wCls.mlngCD = CLng(.Item("CD").Value)
-                    wCls.mlngSCD = CLng(wCls.mlngCD)
+                    wCls.mlngSCD = wCls.mlngCD
                     wCls.mstrNM = "" & .Item("NM").Value.ToString
 
                     wCls.mstrKANA = ""
@@ -753,12 +747,10 @@ subExit:
 
     Private Sub Disp_SelectJan(ByVal frm As frmKisetu)
         Dim intCount As Integer
-        Dim strWork As String
         Dim wCls As clsSYOHN.mclsSYOHN.Data
 
         wCls = Nothing
         intCount = 0
-        strWork = ""
 
         ' 行追加用に変更  チェックを見る
         For j = 0 To frm.dgvJanList.RowCount - 1
@@ -775,7 +767,7 @@ subExit:
                     wCls.mintKAISYA = gintIni会社                                  '----- 会社コード
                     wCls.mintTENPO = fncCheck_CInt(txtTenpo.Text)                  '----- 店舗コード
                     wCls.mlngCD = CLng(.Item("CD").Value)
-                    wCls.mlngSCD = CLng(wCls.mlngCD)
+                    wCls.mlngSCD = wCls.mlngCD
                     wCls.mstrNM = "" & .Item("NM").Value.ToString
 
                     wCls.mstrKANA = ""

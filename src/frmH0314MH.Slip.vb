@@ -29,14 +29,12 @@ Partial Public Class frmH0314MH
 
     Private Sub subTotal_Mrs()
         Dim decKosu As Decimal
-        Dim decSiire As Decimal
         Dim decDKin As Decimal
         Dim decUKin As Decimal
         Dim intC As Integer
         Dim decWork As Decimal
 
         decKosu = 0
-        decSiire = 0
         decDKin = 0
         decUKin = 0
 

@@ -391,7 +391,6 @@ Public Class frmKisetu
     Private Function MakeSQL_JanList() As String
 
         Dim strSQL As String = ""
-        Dim intCntWhere As Integer = 0
         Dim int開始部門 As Integer
         Dim int終了部門 As Integer
         Dim int開始季節 As Integer
@@ -400,7 +399,6 @@ Public Class frmKisetu
 
 
         ''''１．検索条件
-        intCntWhere = 0
         ' Each box is turned into an Integer, and only its ToString is appended. The typed text
         ' itself never reaches the SQL.
         int開始部門 = fncCheck_CInt(Me.txtBumonF.Text)

@@ -370,7 +370,7 @@ Module modH0314MH
         ' The start date and time come from the database clock rather than from the local machine.
         gobjCommDB.pfcGetSysdate()
         gintSTART_Date = gobjCommDB.mintSYSDATE
-        gintSTART_Time = CInt(gobjCommDB.mintSYSDATE_Time)
+        gintSTART_Time = gobjCommDB.mintSYSDATE_Time
 
         With gobjSystem
             ' All system rows are cleared first, so the lookup uses only the company key set
@@ -636,7 +636,6 @@ Module modH0314MH
     ''' </summary>
     Public Function fncPrint(ByVal CntFP As cntFkeyPanel.cntFkeyPanel, ByVal strSQL As String) As Boolean
 
-        Dim lngRetVal As Integer = -1
         Dim objReport As rptSITZ
         Dim strMSG As String = ""
 
