@@ -1,6 +1,6 @@
 Option Strict Off
 
-''' <summary>明細入力（ジョブ 4）</summary>
+''' <summary>明細入力</summary>
 Public Class DetailTests
 
     <Fact>

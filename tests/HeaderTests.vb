@@ -1,6 +1,6 @@
 Option Strict Off
 
-''' <summary>伝票ヘッダーの入力（ジョブ 3）と担当者変更（ジョブ 2）</summary>
+''' <summary>伝票ヘッダーの入力と担当者変更</summary>
 Public Class HeaderTests
 
     <Fact>

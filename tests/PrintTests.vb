@@ -1,7 +1,7 @@
 Option Strict Off
 Imports System.IO
 
-''' <summary>印刷（ジョブ 10）</summary>
+''' <summary>印刷</summary>
 Public Class PrintTests
 
     Private Function fncPageText(ByVal f As frmView) As String

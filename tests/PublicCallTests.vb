@@ -1,6 +1,6 @@
 Option Strict Off
 
-''' <summary>公開の呼び出し：店舗自由選択（ジョブ 13）と仕入税区分（ジョブ 14）</summary>
+''' <summary>公開の呼び出し：店舗自由選択と仕入税区分</summary>
 Public Class PublicCallTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Option Strict Off
 
-''' <summary>F5 品番検索（ジョブ 5）と F4 季節検索（ジョブ 6）</summary>
+''' <summary>F5 品番検索と F4 季節検索</summary>
 Public Class SearchTests
 
     Private Function fncTicked(ByVal dgv As DataGridView) As String

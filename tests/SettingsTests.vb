@@ -1,7 +1,7 @@
 Option Strict Off
 Imports System.IO
 
-''' <summary>設定（ジョブ 11）と終了（ジョブ 12）</summary>
+''' <summary>設定と終了</summary>
 Public Class SettingsTests
 
     Private ReadOnly mstrXml As String = Path.Combine(Application.StartupPath, "INI", "H0314MH_格下伝票入力.xml")

@@ -1,6 +1,6 @@
 Option Strict Off
 
-''' <summary>新規登録（ジョブ 7）、変更（ジョブ 8）、削除（ジョブ 9）、新規・中止（ジョブ 12）</summary>
+''' <summary>新規登録、変更、削除、新規・中止</summary>
 Public Class SlipTests
 
     Private ReadOnly mstrToday As String = Format(Today, "yyyyMMdd")

@@ -1,7 +1,7 @@
 Option Strict Off
 Imports System.IO
 
-''' <summary>起動（ジョブ 1）</summary>
+''' <summary>起動</summary>
 Public Class StartTests
 
     <Fact>
